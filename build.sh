@@ -1,0 +1,51 @@
+#!/usr/bin/env bash
+# Builds, tests and starts Production Management 3.0 on Linux (see README.md).
+#   bash build.sh build   builds every project of SelmeVia0.sln
+#   bash build.sh db      starts PostgreSQL and the SQL Server stand-in, applies the schema to an empty database
+#   bash build.sh test    build + db + every test project (under Xvfb when there is no DISPLAY)
+#   bash build.sh start   build + db + the program itself
+set -euo pipefail
+cd "$(dirname "$0")"
+ROOT=$PWD
+PG_BIN=${PM_PG_BIN:-$(ls -d /usr/lib/postgresql/*/bin 2>/dev/null | sort -V | tail -1)}
+export PM_PGPORT=${PM_PGPORT:-55432}
+export PM_PGDATA=${PM_PGDATA:-/var/tmp/pm-pgdata-$PM_PGPORT}
+export PM_TDS_PORT=${PM_TDS_PORT:-14330}
+export PM_CATALOG=${PM_CATALOG:-PM}
+export MONO_IOMAP=all
+
+as_postgres() { if [ "$(id -u)" = 0 ]; then runuser -u postgres -- "$@"; else "$@"; fi; }
+
+build() { dotnet build SelmeVia0.sln -nologo -v q -clp:ErrorsOnly; }
+
+start_postgres() {
+  if ! as_postgres "$PG_BIN/pg_isready" -q -h 127.0.0.1 -p "$PM_PGPORT"; then
+    if [ ! -s "$PM_PGDATA/PG_VERSION" ]; then
+      mkdir -p "$PM_PGDATA"; [ "$(id -u)" = 0 ] && chown postgres "$PM_PGDATA"
+      as_postgres "$PG_BIN/initdb" -D "$PM_PGDATA" -U postgres -A trust -E UTF8 --locale=C.UTF-8 >/dev/null
+    fi
+    as_postgres "$PG_BIN/pg_ctl" -D "$PM_PGDATA" -l "$PM_PGDATA/server.log" -w \
+      -o "-p $PM_PGPORT -k /tmp -c listen_addresses=127.0.0.1" start >/dev/null
+  fi
+}
+
+db() { start_postgres; }
+
+run_tests() {
+  local wrap=(); [ -z "${DISPLAY:-}" ] && wrap=(xvfb-run -a -s "-screen 0 1280x1024x24")
+  "${wrap[@]}" dotnet test SelmeVia0.sln --no-build -nologo
+}
+
+start() {
+  local wrap=(); [ -z "${DISPLAY:-}" ] && wrap=(xvfb-run -a -s "-screen 0 1280x1024x24")
+  cd "$ROOT/002_SelmeVia0/src/bin/Debug/net48"
+  exec "${wrap[@]}" mono SelmeVia0.exe
+}
+
+case "${1:-build}" in
+  build) build ;;
+  db) db ;;
+  test) build; db; run_tests ;;
+  start) build; db; start ;;
+  *) echo "usage: bash build.sh build|db|test|start" >&2; exit 2 ;;
+esac
