@@ -13,6 +13,8 @@ export PM_PGDATA=${PM_PGDATA:-/var/tmp/pm-pgdata-$PM_PGPORT}
 export PM_TDS_PORT=${PM_TDS_PORT:-14330}
 export PM_CATALOG=${PM_CATALOG:-PM}
 export MONO_IOMAP=all
+# The program reads and writes numbers and dates as on the Italian machines it was made for.
+export LANG=it_IT.UTF-8 LC_ALL=it_IT.UTF-8
 
 as_postgres() { if [ "$(id -u)" = 0 ]; then runuser -u postgres -- "$@"; else "$@"; fi; }
 
