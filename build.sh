@@ -13,8 +13,6 @@ export PM_PGDATA=${PM_PGDATA:-/var/tmp/pm-pgdata-$PM_PGPORT}
 export PM_TDS_PORT=${PM_TDS_PORT:-14330}
 export PM_CATALOG=${PM_CATALOG:-PM}
 export MONO_IOMAP=all
-# The program reads and writes numbers and dates as on the Italian machines it was made for.
-export LANG=it_IT.UTF-8 LC_ALL=it_IT.UTF-8
 
 as_postgres() { if [ "$(id -u)" = 0 ]; then runuser -u postgres -- "$@"; else "$@"; fi; }
 
@@ -33,15 +31,18 @@ start_postgres() {
 
 db() { start_postgres; }
 
+# The program reads and writes numbers and dates as on the Italian machines it was made for.
+italian() { LANG=it_IT.UTF-8 LC_ALL=it_IT.UTF-8 "$@"; }
+
 run_tests() {
   local wrap=(); [ -z "${DISPLAY:-}" ] && wrap=(xvfb-run -a -s "-screen 0 1280x1024x24")
-  "${wrap[@]}" dotnet test SelmeVia0.sln --no-build -nologo
+  italian "${wrap[@]}" dotnet test SelmeVia0.sln --no-build -nologo
 }
 
 start() {
   local wrap=(); [ -z "${DISPLAY:-}" ] && wrap=(xvfb-run -a -s "-screen 0 1280x1024x24")
   cd "$ROOT/002_SelmeVia0/src/bin/Debug/net48"
-  exec "${wrap[@]}" mono SelmeVia0.exe
+  italian "${wrap[@]}" mono SelmeVia0.exe
 }
 
 case "${1:-build}" in
