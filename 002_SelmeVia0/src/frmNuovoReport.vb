@@ -2,7 +2,7 @@ Imports EVNODOR.Controls.Helpers
 Imports PMClasses
 
 Public Class frmNuovoReport
-    Dim excel As Excel.Application
+    Dim excelApp As Excel.Application
     Dim wBook As Excel.Workbook
     Dim wSheet As Excel.Worksheet
     Dim selection As Excel.Range
@@ -166,16 +166,16 @@ Public Class frmNuovoReport
 
         LogEntry(logFile, "Inizializzo excel...")
 
-        excel = New Excel.Application
+        excelApp = New Excel.Application
         ' The template is never opened directly. The copy is opened for writing with links not
         ' updated, and the finished report stays in TempReport.xls.
-        wBook = excel.Workbooks.Open(My.Application.Info.DirectoryPath & "\TempReport.xls", False, False)
+        wBook = excelApp.Workbooks.Open(My.Application.Info.DirectoryPath & "\TempReport.xls", False, False)
         LogEntry(logFile, "Excel inizializzato e file aperto!")
 
-        excel.Visible = False
+        excelApp.Visible = False
         ' With alerts off, Worksheet.Delete and Merge go ahead without Excel's confirmation
         ' prompts. Otherwise they would block the hidden instance.
-        excel.DisplayAlerts = False
+        excelApp.DisplayAlerts = False
 
         ' This reads the end picker's own value, with its time of day, not the normalized
         ' opzioni.dataFine used by the other queries.
@@ -321,7 +321,7 @@ Public Class frmNuovoReport
         ' is already written.
         wBook.Save()
         wBook.Close(False)
-        excel.Quit()
+        excelApp.Quit()
         LogEntry(logFile, "Excel chiuso")
         ' CreaNuovoReport catches nothing. An exception from any step propagates to the caller
         ' with Excel still running and the log still open. FormClosing later closes wBook, quits
@@ -1690,8 +1690,8 @@ Public Class frmNuovoReport
             If wBook IsNot Nothing Then
                 wBook.Close(False)
             End If
-            If excel IsNot Nothing Then
-                excel.Quit()
+            If excelApp IsNot Nothing Then
+                excelApp.Quit()
             End If
             ' Any failure here is shown in a message box and the form still closes.
             If IO.File.Exists(My.Application.Info.DirectoryPath & "\TempReport.xls") Then

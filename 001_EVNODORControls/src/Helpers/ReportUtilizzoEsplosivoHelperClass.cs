@@ -4,6 +4,7 @@ using System.Linq;
 using LinqDataAccess;
 using LinqDataAccess.Produzione.Model;
 using LinqDataAccess.Produzione.Repository;
+using Excel = Microsoft.Office.Interop.Excel;
 
 namespace EVNODOR.Controls.Helpers
 {
