@@ -2,6 +2,7 @@
 # Builds, tests and starts Production Management 3.0 on Linux (see README.md).
 #   bash build.sh build   builds every project of SelmeVia0.sln
 #   bash build.sh db      starts PostgreSQL and the SQL Server stand-in, applies the schema to an empty database
+#                         (stand-in's log: ${TMPDIR:-/tmp}/pm-sqlserver-$PM_TDS_PORT.log)
 #   bash build.sh test    build + db + every test project (under Xvfb when there is no DISPLAY)
 #   bash build.sh start   build + db + the program itself
 set -euo pipefail
@@ -29,7 +30,30 @@ start_postgres() {
   fi
 }
 
-db() { start_postgres; }
+SQLSERVER=$ROOT/stubs/SqlServer/bin/Debug/net10.0/SqlServer.dll
+psql_pm() { "$PG_BIN/psql" -h 127.0.0.1 -p "$PM_PGPORT" -U postgres -tAq "$@"; }
+listening() { (exec 3<>"/dev/tcp/127.0.0.1/$PM_TDS_PORT") 2>/dev/null; }
+
+# The SQL Server stand-in (stubs/SqlServer), in the background, logging to a file.
+start_sqlserver() {
+  [ -f "$SQLSERVER" ] || dotnet build stubs/SqlServer -nologo -v q -clp:ErrorsOnly
+  listening && return
+  setsid dotnet "$SQLSERVER" "$PM_TDS_PORT" >"${TMPDIR:-/tmp}/pm-sqlserver-$PM_TDS_PORT.log" 2>&1 </dev/null &
+  for _ in $(seq 100); do listening && return; sleep 0.2; done
+  echo "the SQL Server stand-in did not start" >&2; return 1
+}
+
+# PostgreSQL, the database $PM_CATALOG, the stand-in; the schema (through the stand-in) into an empty database.
+db() {
+  start_postgres
+  [ "$(psql_pm -d postgres -c "SELECT 1 FROM pg_database WHERE datname = '$PM_CATALOG'")" = 1 ] \
+    || psql_pm -d postgres -c "CREATE DATABASE \"$PM_CATALOG\""
+  start_sqlserver
+  local tables; tables=$(psql_pm -d "$PM_CATALOG" -c "SELECT count(*) FROM information_schema.tables WHERE table_schema = 'public'")
+  if [ "$tables" = 0 ] && ls 002_SelmeVia0/src/Database/*.sql >/dev/null 2>&1; then
+    dotnet "$SQLSERVER" apply "$PM_TDS_PORT" "$PM_CATALOG" 002_SelmeVia0/src/Database/*.sql
+  fi
+}
 
 # The program reads and writes numbers and dates as on the Italian machines it was made for.
 italian() { LANG=it_IT.UTF-8 LC_ALL=it_IT.UTF-8 "$@"; }
