@@ -199,7 +199,14 @@ static class Tsql
                 if (j < t.Count && t[j].IsName) j++;
                 t.Insert(j, new T(K.Word, "ON TRUE"));
             }
-            else if (x.Is("ISNULL") && call) x.Text = "COALESCE";
+            else if (x.Is("ISNULL") && call)
+            {
+                // ISNULL has the type of its first argument: a number literal second (ISNULL(bit, 0)) becomes
+                // a quoted literal, which PostgreSQL reads as that type too
+                x.Text = "COALESCE";
+                int close = Close(t, i + 1);
+                if (t[close - 1].Kind == K.Num && t[close - 2].Kind == K.Comma) t[close - 1].Kind = K.Str;
+            }
             else if ((x.Is("DATEADD") || x.Is("DATEDIFF") || x.Is("DATEPART")) && call) t[i + 2] = new T(K.Str, Part(t[i + 2].Text));
             else if (x.Is("CONVERT") && call) Convert(t, i);
             else if (x.Is("CAST") && call)
