@@ -1,0 +1,59 @@
+namespace EVNODOR.Controls.DAL.Model {
+    using System;
+    using System.ComponentModel;
+    using System.Data.Objects.DataClasses;
+    using System.Runtime.Serialization;
+    using System.Xml.Serialization;
+    
+    /// <summary>
+    /// Daily production, transport and stock by zone.
+    /// </summary>
+    [EdmEntityTypeAttribute(NamespaceName="EVNODOR.Controls.DAL.Model", Name="trasportato")]
+    [Serializable()]
+    [DataContractAttribute(IsReference=true)]
+    public partial class trasportato : EntityObject {
+    
+        #region Factory Method
+    
+        /// <summary>
+        /// Create a new trasportato object.
+        /// </summary>
+        /// <param name="id">Initial value of the id property.</param>
+        public static trasportato Createtrasportato(global::System.Int32 id)
+        {
+            trasportato trasportato = new trasportato();
+            trasportato.id = id;
+            return trasportato;
+        }
+
+        #endregion
+
+        #region Primitive Properties
+    
+        [EdmScalarPropertyAttribute(EntityKeyProperty=true, IsNullable=false)]
+        [DataMemberAttribute()]
+        public global::System.Int32 id
+        {
+            get
+            {
+                return _id;
+            }
+            set
+            {
+                if (_id != value)
+                {
+                    OnidChanging(value);
+                    ReportPropertyChanging("id");
+                    _id = StructuralObject.SetValidValue(value);
+                    ReportPropertyChanged("id");
+                    OnidChanged();
+                }
+            }
+        }
+        private global::System.Int32 _id;
+        partial void OnidChanging(global::System.Int32 value);
+        partial void OnidChanged();
+
+        #endregion
+    }
+}
