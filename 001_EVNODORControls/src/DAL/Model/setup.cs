@@ -19,12 +19,10 @@ namespace EVNODOR.Controls.DAL.Model {
         /// Create a new setup object.
         /// </summary>
         /// <param name="id">Initial value of the id property.</param>
-        /// <param name="coefficiente">Initial value of the coefficiente property.</param>
-        public static setup Createsetup(global::System.Int32 id, global::System.Double coefficiente)
+        public static setup Createsetup(global::System.Int32 id)
         {
             setup setup = new setup();
             setup.id = id;
-            setup.coefficiente = coefficiente;
             return setup;
         }
 
@@ -56,9 +54,9 @@ namespace EVNODOR.Controls.DAL.Model {
         partial void OnidChanging(global::System.Int32 value);
         partial void OnidChanged();
     
-        [EdmScalarPropertyAttribute(EntityKeyProperty=false, IsNullable=false)]
+        [EdmScalarPropertyAttribute(EntityKeyProperty=false, IsNullable=true)]
         [DataMemberAttribute()]
-        public global::System.Double coefficiente
+        public Nullable<global::System.Double> coefficiente
         {
             get
             {
@@ -73,8 +71,8 @@ namespace EVNODOR.Controls.DAL.Model {
                 OncoefficienteChanged();
             }
         }
-        private global::System.Double _coefficiente;
-        partial void OncoefficienteChanging(global::System.Double value);
+        private Nullable<global::System.Double> _coefficiente;
+        partial void OncoefficienteChanging(Nullable<global::System.Double> value);
         partial void OncoefficienteChanged();
 
         #endregion
