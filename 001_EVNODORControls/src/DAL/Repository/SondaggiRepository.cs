@@ -89,13 +89,22 @@ namespace EVNODOR.Controls.DAL.Repository
                 sondaggiHelper.TurniSud += sondaggio.turni.Value;
             }
 
-            // Zona 3 goes into the EstSud totals. Any other zona value is never totalled.
+            // Zona 3 goes into the EstSud totals.
             var sondaggiEstSud = from x in db.sondaggi where x.fine_foro <= dataFine && x.fine_foro >= dataInizio && x.cantiere1.zona == 3 select x;
             foreach (var sondaggio in sondaggiEstSud)
             {
                 sondaggiHelper.MetriEstSud += sondaggio.metri.Value;
                 sondaggiHelper.GiorniEstSud += (sondaggio.fine_foro - sondaggio.inizio_foro).Value.Days + 1;
                 sondaggiHelper.TurniEstSud += sondaggio.turni.Value;
+            }
+
+            // Zona 4 goes into the EstNord totals. Any other zona value is never totalled.
+            var sondaggiEstNord = from x in db.sondaggi where x.fine_foro <= dataFine && x.fine_foro >= dataInizio && x.cantiere1.zona == 4 select x;
+            foreach (var sondaggio in sondaggiEstNord)
+            {
+                sondaggiHelper.MetriEstNord += sondaggio.metri.Value;
+                sondaggiHelper.GiorniEstNord += (sondaggio.fine_foro - sondaggio.inizio_foro).Value.Days + 1;
+                sondaggiHelper.TurniEstNord += sondaggio.turni.Value;
             }
 
             return sondaggiHelper;
