@@ -8,6 +8,17 @@ Public Module mdlVariabili
     ''' <summary>Set by the log-in from utenti.responsabile_produzione.</summary>
     Public IsResponsabileProduzione As Boolean
 
+    ''' <summary>Points the program at the database of My.Settings, or at the port and catalog in
+    ''' PM_TDS_PORT / PM_CATALOG when they are set (the start script and the tests set them).</summary>
+    Public Sub ImpostaConnessione()
+        Dim server As String = My.Settings.ServerName
+        Dim catalogo As String = My.Settings.Catalog
+        If Environ("PM_TDS_PORT") <> "" Then server = server.Split(","c)(0) & "," & Environ("PM_TDS_PORT")
+        If Environ("PM_CATALOG") <> "" Then catalogo = Environ("PM_CATALOG")
+        utility.StringaConnessione = New SqlClient.SqlConnectionStringBuilder With {.DataSource = server,
+            .InitialCatalog = catalogo, .UserID = My.Settings.User, .Password = My.Settings.Password}.ConnectionString
+    End Sub
+
     ''' <summary>What the user chose in frmNuovoReport, handed to frmElaborazione and back.</summary>
     Public Structure opzioniReport
         Dim dataInizio As Date
