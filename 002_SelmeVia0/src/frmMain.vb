@@ -276,8 +276,9 @@ Public Class frmMain
     End Sub
 
     Private Sub RiepilogoPeriodicoToolStripMenuItem_Click(sender As Object, e As EventArgs)
-        frmReportPeriodico.MdiParent = Me
-        frmReportPeriodico.Show()
+        ' The periodic summary is a sheet of the new report.
+        frmNuovoReport.MdiParent = Me
+        frmNuovoReport.Show()
     End Sub
 
     Private Sub UtentiToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles mnuUtenti.Click
@@ -307,8 +308,8 @@ Public Class frmMain
     End Sub
 
     Private Sub UtentiApplicazioneCapiturnoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles UtentiApplicazioneCapiturnoToolStripMenuItem.Click
-        frmUtentiCapiturno.MdiParent = Me
-        frmUtentiCapiturno.Show()
+        frmUtenti.MdiParent = Me
+        frmUtenti.Show()
     End Sub
 
     ''' <summary>
