@@ -4,3 +4,6 @@ Imports System.Reflection
 <Assembly: AssemblyTitle("Production Management")>
 <Assembly: AssemblyProduct("Production Management")>
 <Assembly: AssemblyVersion("3.0.0.0")>
+
+' The VB tests set the forms' controls, which the designer declares Friend.
+<Assembly: Runtime.CompilerServices.InternalsVisibleTo("SelmeVia0.Tests")>
