@@ -12,6 +12,9 @@
 '         frm.btnSalva.PerformClick()
 '         Assert.Equal({"Inserire il nome del cantiere!"}, messaggi.Testi)
 '     End Using
+'
+' Forms: the tests see their Friend controls; PerformClick does nothing until the form is shown
+' (frm.Show()); a menu item in a closed drop-down says Visible = False: read Available.
 Imports System.Reflection
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
