@@ -122,7 +122,7 @@ Public Class frmAvanzamentoGalleria
             datiLivelli.CaricaDati()
 
             'Aggiunge i livelli attivi alla lista
-            For Each tmp In datiLivelli.getLivelliAttivi()
+            For Each tmp In datiLivelli.getLivelliAttivi().Values
                 cmbLivello.Items.Add(tmp.descrizione)
             Next
         Catch ex As Exception
@@ -259,7 +259,7 @@ Public Class frmAvanzamentoGalleria
         Dim tmp As livelli.livello
 
         'Carica il livello corrente
-        For Each tmp In datiLivelli.getLivelliAttivi
+        For Each tmp In datiLivelli.getLivelliAttivi.Values
             ' Levels are matched by description, so descriptions must be unique; the first match
             ' wins.
             If tmp.descrizione = cmbLivello.SelectedItem Then
