@@ -55,11 +55,11 @@ Namespace Global.PMClasses
                 m.peso = RealeCampo(riga("peso"))
                 m.codiceMagazzino = TestoCampo(riga("codice_magazzino"))
                 m.FK_Categoria = InteroCampo(riga("FK_Categoria"))
-                m.insMensile = VeroCampo(riga("insMensile"))
-                m.insAutoRipiena = VeroCampo(riga("insAutoRipiena"))
-                m.valorePerMQRipiena = ImportoCampo(riga("valorePerMQRipiena"))
-                m.Cemento = VeroCampo(riga("Cemento"))
-                m.Fluidificante = VeroCampo(riga("Fluidificante"))
+                m.insMensile = VeroCampo(riga("ins_mensile"))
+                m.insAutoRipiena = VeroCampo(riga("ins_auto_ripiena"))
+                m.valorePerMQRipiena = ImportoCampo(riga("valore_per_mq_ripiena"))
+                m.Cemento = VeroCampo(riga("cemento"))
+                m.Fluidificante = VeroCampo(riga("fluidificante"))
                 If m.attivo Then nuoviAttivi.Add(m) Else nuoviInattivi.Add(m)
             Next
             attivi = nuoviAttivi
@@ -86,7 +86,7 @@ Namespace Global.PMClasses
             parametri.Add(ParametroSql("@attivo", m.attivo))
             parametri.Add(ParametroSql("@categoria", Categoria(m)))
             utility.EseguiSql("insert into materiale (id, descrizione, posizione, preparazione, coltivazione, ripiena, attivo, officina, manutenzione, unita, costo, peso, codice_magazzino, FK_Categoria, " &
-                              "insMensile, insAutoRipiena, valorePerMQRipiena, Cemento, Fluidificante) values (@id, @descrizione, @posizione, @preparazione, @coltivazione, @ripiena, @attivo, " &
+                              "ins_mensile, ins_auto_ripiena, valore_per_mq_ripiena, cemento, fluidificante) values (@id, @descrizione, @posizione, @preparazione, @coltivazione, @ripiena, @attivo, " &
                               "@officina, @manutenzione, @unita, @costo, @peso, @codice, @categoria, @insMensile, @insAutoRipiena, @valorePerMQRipiena, @cemento, @fluidificante)",
                               parametri.ToArray())
             Carica()
@@ -99,8 +99,8 @@ Namespace Global.PMClasses
         Public Sub modificaMateriale(m As materiale, aggiornaCodice As Boolean)
             Dim parametri As List(Of SqlClient.SqlParameter) = ParametriComuni(m)
             Dim sql As String = "update materiale set descrizione = @descrizione, preparazione = @preparazione, coltivazione = @coltivazione, ripiena = @ripiena, officina = @officina, " &
-                                "manutenzione = @manutenzione, unita = @unita, costo = @costo, peso = @peso, codice_magazzino = @codice, insMensile = @insMensile, insAutoRipiena = @insAutoRipiena, " &
-                                "valorePerMQRipiena = @valorePerMQRipiena, Cemento = @cemento, Fluidificante = @fluidificante"
+                                "manutenzione = @manutenzione, unita = @unita, costo = @costo, peso = @peso, codice_magazzino = @codice, ins_mensile = @insMensile, ins_auto_ripiena = @insAutoRipiena, " &
+                                "valore_per_mq_ripiena = @valorePerMQRipiena, cemento = @cemento, fluidificante = @fluidificante"
             If aggiornaCodice Then
                 sql &= ", FK_Categoria = @categoria"
                 parametri.Add(ParametroSql("@categoria", Categoria(m)))

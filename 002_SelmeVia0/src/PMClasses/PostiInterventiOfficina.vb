@@ -1,9 +1,9 @@
 Namespace Global.PMClasses
 
     ''' <summary>
-    ''' Workshop places (table posti_interventi_officina). Deleting only clears attivo; frmRipristina sets it
-    ''' again. Every save reads the table again, so the lists the forms rebuild their grids from
-    ''' follow it.
+    ''' Workshop places (table posti_intervento_officina). Deleting only clears attivo;
+    ''' frmRipristina sets it again. Every save reads the table again, so the lists the forms
+    ''' rebuild their grids from follow it.
     ''' </summary>
     Public Class PostiInterventiOfficina
 
@@ -18,7 +18,7 @@ Namespace Global.PMClasses
 
         Public Sub CaricaPostiInterventi()
             Dim nuoviAttivi As New Hashtable, nuoviInattivi As New Hashtable
-            For Each riga As DataRow In utility.LeggiTabella("select id, descrizione, attivo from posti_interventi_officina").Rows
+            For Each riga As DataRow In utility.LeggiTabella("select id, descrizione, attivo from posti_intervento_officina").Rows
                 Dim r As New recordPostoIntervento
                 r.id = CInt(riga("id"))
                 r.descrizione = TestoCampo(riga("descrizione"))
@@ -40,17 +40,17 @@ Namespace Global.PMClasses
         End Function
 
         Public Function getMaxId() As Integer
-            Return ProssimoId("posti_interventi_officina")
+            Return ProssimoId("posti_intervento_officina")
         End Function
 
         Public Sub InserisciPosto(r As recordPostoIntervento)
-            utility.EseguiSql("insert into posti_interventi_officina (id, descrizione, attivo) values (@id, @descrizione, @attivo)",
+            utility.EseguiSql("insert into posti_intervento_officina (id, descrizione, attivo) values (@id, @descrizione, @attivo)",
                               ParametroSql("@id", r.id), ParametroSql("@descrizione", r.descrizione), ParametroSql("@attivo", r.attivo))
             CaricaPostiInterventi()
         End Sub
 
         Public Sub ModificaPosto(r As recordPostoIntervento)
-            utility.EseguiSql("update posti_interventi_officina set descrizione = @descrizione where id = @id", ParametroSql("@id", r.id), ParametroSql("@descrizione", r.descrizione))
+            utility.EseguiSql("update posti_intervento_officina set descrizione = @descrizione where id = @id", ParametroSql("@id", r.id), ParametroSql("@descrizione", r.descrizione))
             CaricaPostiInterventi()
         End Sub
 
@@ -63,7 +63,7 @@ Namespace Global.PMClasses
         End Sub
 
         Private Sub ImpostaAttivo(id As Integer, attivo As Boolean)
-            utility.EseguiSql("update posti_interventi_officina set attivo = @attivo where id = @id", ParametroSql("@id", id), ParametroSql("@attivo", attivo))
+            utility.EseguiSql("update posti_intervento_officina set attivo = @attivo where id = @id", ParametroSql("@id", id), ParametroSql("@attivo", attivo))
             CaricaPostiInterventi()
         End Sub
 

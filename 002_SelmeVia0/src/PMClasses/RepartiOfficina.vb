@@ -1,9 +1,9 @@
 Namespace Global.PMClasses
 
     ''' <summary>
-    ''' Workshop departments (table reparti_officina). Deleting only clears attivo; frmRipristina sets it
-    ''' again. Every save reads the table again, so the lists the forms rebuild their grids from
-    ''' follow it.
+    ''' Workshop departments (table reparti_officina). Deleting only clears attivo; frmRipristina
+    ''' sets it again. Every save reads the table again, so the lists the forms rebuild their grids
+    ''' from follow it.
     ''' </summary>
     Public Class RepartiOfficina
 

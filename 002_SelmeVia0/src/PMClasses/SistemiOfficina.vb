@@ -1,8 +1,8 @@
 Namespace Global.PMClasses
 
     ''' <summary>
-    ''' Workshop systems (table sistemi_officina). Deleting only clears attivo; frmRipristina sets it
-    ''' again. Every save reads the table again, so the lists the forms rebuild their grids from
+    ''' Workshop systems (table sistemi_officina). Deleting only clears attivo; frmRipristina sets
+    ''' it again. Every save reads the table again, so the lists the forms rebuild their grids from
     ''' follow it.
     ''' </summary>
     Public Class SistemiOfficina

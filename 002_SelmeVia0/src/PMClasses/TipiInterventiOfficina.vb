@@ -1,9 +1,9 @@
 Namespace Global.PMClasses
 
     ''' <summary>
-    ''' Kinds of workshop intervention (table tipi_interventi_officina). Deleting only clears attivo; frmRipristina sets it
-    ''' again. Every save reads the table again, so the lists the forms rebuild their grids from
-    ''' follow it.
+    ''' Kinds of workshop intervention (table tipi_intervento_officina). Deleting only clears
+    ''' attivo; frmRipristina sets it again. Every save reads the table again, so the lists the
+    ''' forms rebuild their grids from follow it.
     ''' </summary>
     Public Class TipiInterventiOfficina
 
@@ -18,7 +18,7 @@ Namespace Global.PMClasses
 
         Public Sub CaricaTipiInterventi()
             Dim nuoviAttivi As New Hashtable, nuoviInattivi As New Hashtable
-            For Each riga As DataRow In utility.LeggiTabella("select id, descrizione, attivo from tipi_interventi_officina").Rows
+            For Each riga As DataRow In utility.LeggiTabella("select id, descrizione, attivo from tipi_intervento_officina").Rows
                 Dim r As New recordTipoIntervento
                 r.id = CInt(riga("id"))
                 r.descrizione = TestoCampo(riga("descrizione"))
@@ -40,17 +40,17 @@ Namespace Global.PMClasses
         End Function
 
         Public Function getMaxId() As Integer
-            Return ProssimoId("tipi_interventi_officina")
+            Return ProssimoId("tipi_intervento_officina")
         End Function
 
         Public Sub InserisciTipo(r As recordTipoIntervento)
-            utility.EseguiSql("insert into tipi_interventi_officina (id, descrizione, attivo) values (@id, @descrizione, @attivo)",
+            utility.EseguiSql("insert into tipi_intervento_officina (id, descrizione, attivo) values (@id, @descrizione, @attivo)",
                               ParametroSql("@id", r.id), ParametroSql("@descrizione", r.descrizione), ParametroSql("@attivo", r.attivo))
             CaricaTipiInterventi()
         End Sub
 
         Public Sub ModificaTipo(r As recordTipoIntervento)
-            utility.EseguiSql("update tipi_interventi_officina set descrizione = @descrizione where id = @id", ParametroSql("@id", r.id), ParametroSql("@descrizione", r.descrizione))
+            utility.EseguiSql("update tipi_intervento_officina set descrizione = @descrizione where id = @id", ParametroSql("@id", r.id), ParametroSql("@descrizione", r.descrizione))
             CaricaTipiInterventi()
         End Sub
 
@@ -63,7 +63,7 @@ Namespace Global.PMClasses
         End Sub
 
         Private Sub ImpostaAttivo(id As Integer, attivo As Boolean)
-            utility.EseguiSql("update tipi_interventi_officina set attivo = @attivo where id = @id", ParametroSql("@id", id), ParametroSql("@attivo", attivo))
+            utility.EseguiSql("update tipi_intervento_officina set attivo = @attivo where id = @id", ParametroSql("@id", id), ParametroSql("@attivo", attivo))
             CaricaTipiInterventi()
         End Sub
 

@@ -30,10 +30,10 @@ Namespace Global.PMClasses
             Return Record(utility.LeggiTabella("select id, descrizione, importo from indennita where id = @id", ParametroSql("@id", id)).Rows(0))
         End Function
 
-        ''' <summary>Adds a kind under the next free id.</summary>
+        ''' <summary>Adds a kind; the table gives it its id.</summary>
         Public Sub InserisciIndennita(r As recordIndennita)
-            utility.EseguiSql("insert into indennita (id, descrizione, importo, attivo) values (@id, @descrizione, @importo, @attivo)",
-                              ParametroSql("@id", ProssimoId("indennita")), ParametroSql("@descrizione", r.descrizione), ParametroSql("@importo", r.importo), ParametroSql("@attivo", True))
+            utility.EseguiSql("insert into indennita (descrizione, importo, attivo) values (@descrizione, @importo, @attivo)",
+                              ParametroSql("@descrizione", r.descrizione), ParametroSql("@importo", r.importo), ParametroSql("@attivo", True))
         End Sub
 
         Public Sub ModificaIndennita(r As recordIndennita)
