@@ -150,6 +150,9 @@ Public Class frmModDettagliProd
         ' panels.
         tipoControlli = tipo.ToLower
         rapportino = rapportinoCorrente
+        ' The editor may still be open on another section: its panels go.
+        tabControlli.TabPages.Clear()
+        numControlli = 0
         cmdAggiungi.Enabled = True
 
         Select Case tipoControlli
@@ -202,7 +205,7 @@ Public Class frmModDettagliProd
             If tableLayout.Controls.Count < controlliPerPagina And i + 1 < tabControlli.TabPages.Count Then
                 Dim successivoLayout As TableLayoutPanel = tabControlli.TabPages(i + 1).Controls(0)
                 If successivoLayout.Controls.Count > 0 Then
-                    Dim firstControl As PMControls.utilizzoPala = successivoLayout.Controls(0)
+                    Dim firstControl As PMControls.pannelloDettaglio = successivoLayout.Controls(0)
                     successivoLayout.Controls.Remove(firstControl)
                     ' The moved panel is told its new page index. The removal handlers use the
                     ' index a panel reports to find its page, so without this they would look on
@@ -315,10 +318,10 @@ Public Class frmModDettagliProd
                 Next
                 frmRapportini.AggiornaProduzione()
             Case "operai"
-                Dim pagina As TabPage = tabControlli.TabPages(0)
-                Dim tableLayout As TableLayoutPanel = pagina.Controls(0)
                 Dim totOreLavoro As Double
                 Dim update As String
+                For Each pagina As TabPage In tabControlli.TabPages
+                Dim tableLayout As TableLayoutPanel = pagina.Controls(0)
                 For Each control As PMControls.lavoroOperai In tableLayout.Controls
                     Dim risultato As Integer = control.SalvaDati
                     If risultato <> -2 Then
@@ -332,15 +335,14 @@ Public Class frmModDettagliProd
                         MsgBox("Dati incompleti, compilare tutti i campi e riprovare.", MsgBoxStyle.Information, "Dati mancanti")
                         Exit Sub
                     End If
-                    ' Running total of worker hours. The update runs inside the loop, so each pass
-                    ' overwrites ore_tot with the sum so far. Panels with 8 and 4.5 hours write 8,
-                    ' then 12.5.
+                    ' Running total of worker hours: panels with 8 and 4.5 hours give 12.5.
                     totOreLavoro += control.RestituisciOre()
-
-                    update = "update rapportino set ore_tot = " & utility.ConvertiAPunto(totOreLavoro.ToString)
-                    update &= " where id = " & rapportino.id
-                    utility.EseguiSql(update)
                 Next
+                Next
+                ' Written once every page is saved, also when no worker is left (0).
+                update = "update rapportino set ore_tot = " & utility.ConvertiAPunto(totOreLavoro.ToString)
+                update &= " where id = " & rapportino.id
+                utility.EseguiSql(update)
                 frmRapportini.AggiornaOre()
             Case "ripiena"
                 For Each pagina As TabPage In tabControlli.TabPages
@@ -457,6 +459,7 @@ Public Class frmModDettagliProd
             Case "operai"
                 ' recordOperaio is assigned only through NuovoOperaio, so the new panel uses
                 ' whatever worker was last set there.
+                frmAggiungiOperaio.Giorno = rapportino.data
                 If frmAggiungiOperaio.ShowDialog = DialogResult.OK Then
                     Dim nuovoControllo As New PMControls.lavoroOperai(recordOperaio.matricola, recordOperaio.cognome, recordOperaio.nome, rapportino.data, rapportino.id, recordOperaio.oreRimanenti, False)
                     AddHandler nuovoControllo.ControlloEliminato, AddressOf EliminaControllo

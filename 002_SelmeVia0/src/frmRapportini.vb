@@ -757,7 +757,7 @@ Public Class frmRapportini
 
             'Valorizza il rapportino
             With rapportinoCorrente
-                .turno = turno.id
+                .idTurno = turno.id
                 .idCantiere = cantiere.id
                 .idLavoro = lavoro.id
                 .matCapoturno = capoturno.matricola
