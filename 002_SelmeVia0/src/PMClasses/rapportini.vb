@@ -114,6 +114,7 @@ Namespace Global.PMClasses
             For Each tabella As String In {"utilizzo_materiale", "utilizzo_esplosivo", "utilizzo_macchine", "ripiena", "estrazione", "cdc_operai"}
                 utility.EseguiSql("delete from " & tabella & " where rapportino = @id", New SqlParameter("@id", r.id))
             Next
+            utility.EseguiSql("delete from attivita_rapportino where FK_Rapportino = @id", New SqlParameter("@id", r.id))
             utility.EseguiSql("delete from rapportino where id = @id", New SqlParameter("@id", r.id))
         End Sub
 
