@@ -56,12 +56,12 @@ Public Class RapportiniTest
         Dim frm = ApriGiorno()
         Dim grd = Ctl(Of DataGridView)(frm, "grdRapportini")
         Assert.Equal({9001, 9002}, grd.Rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Cells("id").Value)).Where(Function(i) i > 9000).OrderBy(Function(i) i))
-        Dim riga = Riga(grd, 9001)
-        Assert.Equal("Primo - Mattino", riga.Cells("turno").Value)
-        Assert.Equal("Rossi Mario", riga.Cells("nomCapoturno").Value)
-        Assert.Equal("Cantiere uno", riga.Cells("cantiere").Value)
-        Assert.Equal(70.0, riga.Cells("totProduzione").Value)
-        Assert.Equal(50.0, riga.Cells("totSterile").Value)
+        Dim rigaRapportino = Riga(grd, 9001)
+        Assert.Equal("Primo - Mattino", rigaRapportino.Cells("turno").Value)
+        Assert.Equal("Rossi Mario", rigaRapportino.Cells("nomCapoturno").Value)
+        Assert.Equal("Cantiere uno", rigaRapportino.Cells("cantiere").Value)
+        Assert.Equal(70.0, rigaRapportino.Cells("totProduzione").Value)
+        Assert.Equal(50.0, rigaRapportino.Cells("totSterile").Value)
     End Sub
 
     <Fact>
