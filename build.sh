@@ -60,7 +60,7 @@ italian() { LANG=it_IT.UTF-8 LC_ALL=it_IT.UTF-8 "$@"; }
 
 run_tests() {
   local wrap=(); [ -z "${DISPLAY:-}" ] && wrap=(xvfb-run -a -s "-screen 0 1280x1024x24")
-  italian "${wrap[@]}" dotnet test SelmeVia0.sln --no-build -nologo
+  DOTNET_CLI_UI_LANGUAGE=en italian "${wrap[@]}" dotnet test SelmeVia0.sln --no-build -nologo
 }
 
 start() {
