@@ -66,6 +66,7 @@ Public Class frmConsumiMateriali
             ' The id column is hidden but still read by name when a row is double-clicked.
             grdConsumi.Columns(0).Visible = False
             txtCostoTotale.Text = FormatNumber(costoTot, 2)
+            cmdCorreggi.Enabled = True
 
 
         Catch ex As Exception
@@ -197,7 +198,7 @@ Public Class frmConsumiMateriali
 
         frmElaborazione.Show()
 
-        ' The caller passes a zero or negative difference when consumption must grow, so it is
+        ' The caller passes a negative difference when consumption must grow, so it is
         ' negated here. For example, -3 becomes 3.
         quantitaRimanente = quantita * -1
 
@@ -284,6 +285,8 @@ Public Class frmConsumiMateriali
                     ripeti = True
                 End If
             Next
+            ' Read again, so the next pass cuts only what is still above the stock.
+            datiLetti = datiMateriali.VerificaConsumi(dateStart.Value, dateEnd.Value, txtPercorso.Text, 3, 7, 17)
 
         Loop
 
@@ -327,7 +330,7 @@ Public Class frmConsumiMateriali
                     'diminuisco i consumi
 
                     RiduciConsumi(idMateriale, vatiate)
-                Else
+                ElseIf vatiate < 0 Then
                     'aumento i consumi
                     AumentaConsumi(idMateriale, vatiate)
 

@@ -124,7 +124,7 @@ Public Class frmTrasportato
             txtStockS.Text = risultato.stockSud
             txtStockES.Text = risultato.stockEstSud
             txtStockEN.Text = risultato.stockEstNord
-            txtPTot.Text = risultato.prodSud + risultato.prodNord
+            txtPTot.Text = risultato.prodSud + risultato.prodNord + risultato.prodEstSud + risultato.prodEstNord
             txtTraspTot.Text = risultato.traspNord + risultato.traspSud + risultato.traspEstSud + risultato.traspEstNord
             txtStockTot.Text = risultato.stockSud + risultato.stockNord + risultato.stockEstSud + risultato.stockEstNord
 

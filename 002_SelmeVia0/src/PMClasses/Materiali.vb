@@ -122,6 +122,59 @@ Namespace Global.PMClasses
             Carica()
         End Sub
 
+        ''' <summary>A material used in a period, against the stock sheet of the warehouse.</summary>
+        Public Structure consumiMateriale
+            Dim id As Integer
+            Dim descrizione As String
+            ''' <summary>The quantity used in the shift reports of the period.</summary>
+            Dim consumi As Double
+            ''' <summary>The quantity the stock sheet gives; 0 when the material is not in it.</summary>
+            Dim disponibilita As Double
+            ''' <summary>consumi times the cost of the material.</summary>
+            Dim costoConsumato As Double
+        End Structure
+
+        ''' <summary>
+        ''' The materials used in the shift reports of the days dal to al (key = id), each with the
+        ''' quantity of the stock sheet percorsoExcel: its first sheet, read as frmImportaMateriali
+        ''' reads the warehouse's export, from row 2 down to the first row with column 1 empty; in
+        ''' a row whose column colSelezione reads "Qty", column colQuantita is the quantity of the
+        ''' material named in column colDescrizione.
+        ''' </summary>
+        Public Function VerificaConsumi(dal As Date, al As Date, percorsoExcel As String, colDescrizione As Integer, colSelezione As Integer, colQuantita As Integer) As Hashtable
+            Dim consumi As New Hashtable
+            Dim idPerDescrizione As New Dictionary(Of String, Integer)
+            For Each riga As DataRow In utility.LeggiTabella("select m.id, m.descrizione, m.costo, sum(u.quantita) as consumi from utilizzo_materiale u " &
+                                                             "join rapportino r on r.id = u.rapportino join materiale m on m.id = u.materiale " &
+                                                             "where r.data >= @dal and r.data < @al group by m.id, m.descrizione, m.costo",
+                                                             ParametroSql("@dal", dal.Date), ParametroSql("@al", al.Date.AddDays(1))).Rows
+                Dim c As New consumiMateriale
+                c.id = CInt(riga("id"))
+                c.descrizione = TestoCampo(riga("descrizione"))
+                c.consumi = RealeCampo(riga("consumi"))
+                c.costoConsumato = c.consumi * RealeCampo(riga("costo"))
+                consumi.Add(c.id, c)
+                idPerDescrizione(c.descrizione) = c.id
+            Next
+            Dim appExcel As New Excel.Application
+            Try
+                Dim foglio As Excel.Worksheet = CType(appExcel.Workbooks.Open(percorsoExcel).Worksheets(1), Excel.Worksheet)
+                Dim rigaExcel As Integer = 2
+                Do While foglio.Cells(rigaExcel, 1).Text <> ""
+                    Dim descrizione As String = utility.EliminaSpazi(foglio.Cells(rigaExcel, colDescrizione).Text)
+                    If utility.EliminaSpazi(foglio.Cells(rigaExcel, colSelezione).Text) = "Qty" AndAlso idPerDescrizione.ContainsKey(descrizione) Then
+                        Dim c As consumiMateriale = consumi(idPerDescrizione(descrizione))
+                        c.disponibilita += CDbl(If(foglio.Cells(rigaExcel, colQuantita).Value, 0))
+                        consumi(c.id) = c
+                    End If
+                    rigaExcel += 1
+                Loop
+            Finally
+                appExcel.Quit()
+            End Try
+            Return consumi
+        End Function
+
         ''' <summary>The values of the columns every save writes.</summary>
         Private Function ParametriComuni(m As materiale) As List(Of SqlClient.SqlParameter)
             Return New List(Of SqlClient.SqlParameter) From {
