@@ -9,6 +9,10 @@ Public Class frmElaborazione
 
     Private opzioniCreazioneKPI As frmReportKPI.opzioniKPI
 
+    ' The form that asked for the work: the worker thread runs its CreaNuovoReport/CreaReportKPI,
+    ' since a default instance reached from that thread would be another, hidden one.
+    Private richiedente As Object
+
     Private Sub frmElaborazione_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         Me.ProgressBar1.Style = ProgressBarStyle.Marquee
     End Sub
@@ -16,8 +20,9 @@ Public Class frmElaborazione
     ''' opzioni must be an opzioniReport for nuovoReport and an opzioniKPI for reportKPI. Call again
     ''' only after the previous run ends, because RunWorkerAsync fails while busy.
     ''' </summary>
-    Public Sub AvviaElaborazione(richiesta As tipologiaElaborazione, opzioni As Object)
+    Public Sub AvviaElaborazione(richiesta As tipologiaElaborazione, opzioni As Object, richiedente As Object)
         tipoElaborazione = richiesta
+        Me.richiedente = richiedente
         Select Case tipoElaborazione
             Case tipologiaElaborazione.nuovoReport
                 Me.Label1.Text = "Attendere, creazione report in corso..."
@@ -40,9 +45,9 @@ Public Class frmElaborazione
     Private Sub bgwProcesso_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bgwProcesso.DoWork
         Select Case tipoElaborazione
             Case tipologiaElaborazione.nuovoReport
-                frmNuovoReport.CreaNuovoReport(opzioniCreazioneReport)
+                richiedente.CreaNuovoReport(opzioniCreazioneReport)
             Case tipologiaElaborazione.reportKPI
-                frmReportKPI.CreaReportKPI(opzioniCreazioneKPI)
+                richiedente.CreaReportKPI(opzioniCreazioneKPI)
         End Select
     End Sub
 
@@ -52,9 +57,9 @@ Public Class frmElaborazione
     Private Sub bgwProcesso_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bgwProcesso.RunWorkerCompleted
         Select Case tipoElaborazione
             Case tipologiaElaborazione.nuovoReport
-                frmNuovoReport.ReportCompletato()
+                richiedente.ReportCompletato()
             Case tipologiaElaborazione.reportKPI
-                frmReportKPI.ReportCompletato()
+                richiedente.ReportCompletato()
         End Select
     End Sub
 End Class

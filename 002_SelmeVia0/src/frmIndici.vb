@@ -262,7 +262,7 @@ Public Class frmIndici
         lblUnitaEsp.Text = "unità / tons sterile rampa"
 
         Try
-            lblValoreEsp.Text = FormatNumber(datiIndici.materialePerTonsScavo(esp.id, selFiltri), NumeroDecimali)
+            lblValoreEsp.Text = FormatNumber(datiIndici.esplosivoPerTonsScavo(esp.id, selFiltri), NumeroDecimali)
         Catch ex As Exception
             utility.LogErrore("frmIndici", "Errore calcolo esplosivo per tonnellate di sterile rampa. " & ex.Message)
             MsgBox("Errore calcolo esplosivo per tonnellate di sterile rampa. " & ex.Message, MsgBoxStyle.Critical, "Errore calcolo indice")

@@ -400,7 +400,7 @@ Public Class frmNuovoReport
         ' cannot start while one is running.
         cmdCrea.Enabled = False
         frmElaborazione.Show()
-        frmElaborazione.AvviaElaborazione(frmElaborazione.tipologiaElaborazione.nuovoReport, opzioni)
+        frmElaborazione.AvviaElaborazione(frmElaborazione.tipologiaElaborazione.nuovoReport, opzioni, Me)
     End Sub
 
 #Region "Pagine"
@@ -926,7 +926,7 @@ Public Class frmNuovoReport
             Dim scavoEstNord As Double = datiRapportini.GetMetriScavoRampe(dataModel, dataInizio, dataFine, LinqDataAccess.Produzione.Model.Zona.EstNord)
             Dim scavoCDC As Double = datiRapportini.GetMetriScavoRampe(dataModel, dataInizio, dataFine, LinqDataAccess.Produzione.Model.Zona.CDC)
 
-            Dim totale As Double = scavoNord + scavoSud + scavoCDC
+            Dim totale As Double = scavoNord + scavoSud + scavoEstSud + scavoEstNord + scavoCDC
 
             wSheet.Cells(22, 3) = totale
             wSheet.Cells(22, 4) = scavoNord
@@ -1548,6 +1548,7 @@ Public Class frmNuovoReport
                     ' days in the range.
                     wSheet.Cells(i, 4) = 0
                     wSheet.Cells(i, 5) = 0
+                    wSheet.Cells(i, 6) = 0
                     wSheet.Cells(i, 7) = 0
                     wSheet.Cells(i, 8) = 0
                     wSheet.Cells(i, 9) = 0

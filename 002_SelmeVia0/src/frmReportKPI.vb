@@ -156,7 +156,7 @@ Public Class frmReportKPI
             wSheet.Cells(10, 4) = FormatNumber(datiKPIPeriodo.estrazione_talco, 2)
             fileLog.WriteLine("Tonnellate obbiettivo: " & datiKPIPeriodo.estrazione_talco)
             ' The report uses the coefficient from opzioni here. Calls with -1 as the last
-            ' argument feed the overall rows, and calls with 2 feed the sud estensione rows.
+            ' argument feed the overall rows, and calls with 3 (Estensione Sud) feed the sud estensione rows.
             datiProdPeriodo = datiProduzione.TotaleProduzione(opzioni.dataInizio, opzioni.dataFine, opzioni.coefficiente, -1)
             datiProdDettagliatoPeriodo = datiProduzione.TotaleProduzioneDettagliata(opzioni.dataInizio, opzioni.dataFine)
             fileLog.WriteLine("Tonnellate realizzate: " & datiProdPeriodo.prodTotale)
@@ -483,6 +483,7 @@ Public Class frmReportKPI
             'UOMO / TONNELLATA SUD ESTENSIONE SOTTO TALCO
             variabile1 = datiStatistichePeriodo.estSottoTalco
             variabile2 = datiProdDettagliatoPeriodo.totaleTalco.estensioneSudST
+            variabile3 = datiSterilePeriodo.coltivazioneEstSudSottoTalco + datiProdDettagliatoPeriodo.sterileGrigio.estsudSottoTalco
             variabile4 = variabile2 + variabile3
             fileLog.WriteLine("Giornate operai Sud Estensione sotto talco: " & variabile1)
             fileLog.WriteLine("Produzione Sud Estensione sotto talco: " & variabile2)
@@ -504,6 +505,7 @@ Public Class frmReportKPI
             'UOMO / TONNELLATA SUD ESTENSIONE SOTTO CEMENTO
             variabile1 = datiStatistichePeriodo.estSottoCemento
             variabile2 = datiProdDettagliatoPeriodo.totaleTalco.estensioneSudSC
+            variabile3 = datiSterilePeriodo.coltivazioneEstSudSottoCemento + datiProdDettagliatoPeriodo.sterileGrigio.estsudSottoCemento
             variabile4 = variabile2 + variabile3
             fileLog.WriteLine("Giornate operai Sud Estensione sotto cemento: " & variabile1)
             fileLog.WriteLine("Produzione Sud Estensione sotto cemento: " & variabile2)
@@ -564,19 +566,19 @@ Public Class frmReportKPI
             End If
 
             'DETTAGLIO SUD ESTENSIONE
-            datiRipienaPeriodo = datiRipiena.TotaleRipiena(opzioni.dataInizio, opzioni.dataFine, 2)
-            ' Both the backfill totals and the shifts are refetched with 2, replacing the overall
-            ' figures used for rows 46 to 48. Row 49 adds nord and sud of this subset.
-            datiStatistichePeriodo = datiStatistichePersonale.getGiornateOperaiRipiena(opzioni.dataInizio, opzioni.dataFine, 2)
+            datiRipienaPeriodo = datiRipiena.TotaleRipiena(opzioni.dataInizio, opzioni.dataFine, 3)
+            ' Both the backfill totals and the shifts are refetched with 3, replacing the overall
+            ' figures used for rows 46 to 48. Row 49 takes the Estensione Sud of this subset.
+            datiStatistichePeriodo = datiStatistichePersonale.getGiornateOperaiRipiena(opzioni.dataInizio, opzioni.dataFine, 3)
             fileLog.WriteLine("DETTAGLIO SUD ESTENSIONE")
             variabile1 = datiStatistichePeriodo.totale
             fileLog.WriteLine("Giornate operai ripiena sud estensione: " & variabile1)
-            fileLog.WriteLine("Metri cubi ripiena sud estensione: " & datiRipienaPeriodo.ripienaNord + datiRipienaPeriodo.ripienaSud)
-            fileLog.WriteLine("Produttività ripiena sud estensione: " & (datiRipienaPeriodo.ripienaNord + datiRipienaPeriodo.ripienaSud) / variabile1)
+            fileLog.WriteLine("Metri cubi ripiena sud estensione: " & datiRipienaPeriodo.ripienaEstSud)
+            fileLog.WriteLine("Produttività ripiena sud estensione: " & datiRipienaPeriodo.ripienaEstSud / variabile1)
             If variabile1 = 0 Then
                 wSheet.Cells(49, 4) = "-"
             Else
-                wSheet.Cells(49, 4) = FormatNumber((datiRipienaPeriodo.ripienaNord + datiRipienaPeriodo.ripienaSud) / variabile1, 2)
+                wSheet.Cells(49, 4) = FormatNumber(datiRipienaPeriodo.ripienaEstSud / variabile1, 2)
             End If
 
             'PRODUTTIVITA' SCAVO RAMPE
@@ -643,21 +645,21 @@ Public Class frmReportKPI
 
             'SUD ESTENSIONE
             'Dati per le tonnellate scavo rampe
-            datiSterilePeriodo = datiSterile.TotaleSterile(opzioni.dataInizio, opzioni.dataFine, 2, CInt(nudCoefficiente.Value))
-            datiStatistichePeriodo = datiStatistichePersonale.getGiornateOperaiEstrazione(opzioni.dataInizio, opzioni.dataFine, 2)
+            datiSterilePeriodo = datiSterile.TotaleSterile(opzioni.dataInizio, opzioni.dataFine, 3, CInt(nudCoefficiente.Value))
+            datiStatistichePeriodo = datiStatistichePersonale.getGiornateOperaiEstrazione(opzioni.dataInizio, opzioni.dataFine, 3)
             variabile1 = datiStatistichePeriodo.totale
-            fileLog.WriteLine("Tonnellate scavo rampe sud estensione: " & datiSterilePeriodo.scavoRampeSud + datiSterilePeriodo.scavoRampeNord)
+            fileLog.WriteLine("Tonnellate scavo rampe sud estensione: " & datiSterilePeriodo.scavoRampeEstSud)
             variabile1 = datiStatistichePeriodo.totale
             fileLog.WriteLine("Giornate scavo rampe sud estensione: " & variabile1)
-            fileLog.WriteLine("Produttività scavo rampe sud estensione: " & (datiSterilePeriodo.scavoRampeSud + datiSterilePeriodo.scavoRampeNord) / variabile1)
+            fileLog.WriteLine("Produttività scavo rampe sud estensione: " & datiSterilePeriodo.scavoRampeEstSud / variabile1)
 
-            variabile2 = (datiSterilePeriodo.scavoRampeSud + datiSterilePeriodo.scavoRampeNord) / CDbl(nudDensita.Value) / CDbl(nudSezione.Value)
+            variabile2 = datiSterilePeriodo.scavoRampeEstSud / CDbl(nudDensita.Value) / CDbl(nudSezione.Value)
 
             If variabile1 = 0 Then
                 wSheet.Cells(57, 4) = "-"
                 wSheet.Cells(57, 6) = "-"
             Else
-                wSheet.Cells(57, 4) = FormatNumber((datiSterilePeriodo.scavoRampeSud + datiSterilePeriodo.scavoRampeNord) / variabile1, 2)
+                wSheet.Cells(57, 4) = FormatNumber(datiSterilePeriodo.scavoRampeEstSud / variabile1, 2)
                 wSheet.Cells(57, 6) = FormatNumber(variabile2 / variabile1, 2)
             End If
 
@@ -742,7 +744,7 @@ Public Class frmReportKPI
         ' The work is handed to frmElaborazione with type reportKPI. This form does not call
         ' CreaReportKPI itself.
         frmElaborazione.Show()
-        frmElaborazione.AvviaElaborazione(frmElaborazione.tipologiaElaborazione.reportKPI, opzioni)
+        frmElaborazione.AvviaElaborazione(frmElaborazione.tipologiaElaborazione.reportKPI, opzioni, Me)
 
     End Sub
 

@@ -85,7 +85,9 @@ Public Class frmReportUtilizzoEsplosivo
       foglio = ApplicationExcel.Workbooks.Open(tempFileName).Worksheets(1)
 
 
-      EVNODOR.Controls.Helpers.ReportUtilizzoEsplosivoHelperClass.CreaReport(foglio, dtpInizio.Value, dtpFine.Value, CInt(nudMinOreMacchina.Value), Nothing, Nothing)
+      EVNODOR.Controls.Helpers.ReportUtilizzoEsplosivoHelperClass.CreaReport(foglio, dtpInizio.Value, dtpFine.Value, CInt(nudMinOreMacchina.Value),
+        If(chkFiltraCantiere.Checked, elencoCantieri(cmbCantiere.SelectedIndex).id, CType(Nothing, Integer?)),
+        If(chkFiltraEsplosivo.Checked, elencoEsplosivi(cmbEsplosivo.SelectedIndex).id, CType(Nothing, Integer?)))
 
       Dim sfd As New SaveFileDialog()
       sfd.Title = "Salva report utilizzo esplosivo"

@@ -227,7 +227,7 @@ namespace EVNODOR.Controls.Helpers
                         // The grey share is scaled by the report's percentage coefficient. With
                         // grigio 10, 5 t per bucket and coefficient 40, it adds 10 × 5 × 0.4 = 20
                         // t.
-                        totVulcaniche += ((estr.doc.Value + estr.bianco.Value + estr.doc.Value) * estr.tonnellateBenna) + (estr.grigio.Value * estr.tonnellateBenna * (rapportino.coefficiente / 100));
+                        totVulcaniche += ((estr.doc.Value + estr.bianco.Value) * estr.tonnellateBenna) + (estr.grigio.Value * estr.tonnellateBenna * (rapportino.coefficiente / 100));
                         totPelite += estr.sterile_talcoso.Value * estr.tonnellateBenna;
                         totSterile += estr.sterile.Value * estr.tonnellateBenna;
                     }

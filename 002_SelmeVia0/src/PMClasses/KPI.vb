@@ -34,6 +34,7 @@ Namespace Global.PMClasses
 
         Private datiCaricati As New Hashtable
         Private anni As New List(Of Integer)
+        Private datiAnnuali As New Hashtable
 
         ''' <summary>Reads every row, for getDatiKPICaricati and getAnniCaricati.</summary>
         Public Sub CaricaKPI()
@@ -58,6 +59,20 @@ Namespace Global.PMClasses
                 Tieni(e)
             Next
         End Sub
+
+        ''' <summary>Reads the rows of the whole years (mese -1), for getDatiKPIAnnuali.</summary>
+        Public Sub CaricaKPIAnnuali()
+            CaricaKPI()
+            datiAnnuali = New Hashtable
+            For Each e As elementoKPI In datiCaricati.Values
+                If e.mese = -1 Then datiAnnuali(e.anno) = e
+            Next
+        End Sub
+
+        ''' <summary>The rows of the whole years read, key = the year.</summary>
+        Public Function getDatiKPIAnnuali() As Hashtable
+            Return datiAnnuali
+        End Function
 
         ''' <summary>The rows read, key = meseKPI.</summary>
         Public Function getDatiKPICaricati() As Hashtable

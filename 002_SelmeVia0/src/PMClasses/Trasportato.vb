@@ -111,6 +111,24 @@ Namespace Global.PMClasses
             Loop
         End Sub
 
+        ''' <summary>Tonnes, every zone.</summary>
+        Public Structure totaliTrasportato
+            ''' <summary>Transported in the days.</summary>
+            Dim traspTot As Double
+            ''' <summary>In stock at the end of the last day (the last record up to it).</summary>
+            Dim stockTot As Double
+        End Structure
+
+        Public Function TotaleTrasportato(dal As Date, al As Date) As totaliTrasportato
+            Dim totali As New totaliTrasportato
+            For Each r As RecordTrasportato In LeggiDati(dal, al).Values
+                totali.traspTot += r.traspNord + r.traspSud + r.traspEstSud + r.traspEstNord
+            Next
+            Dim ultimo As RecordTrasportato = recordPrecedente(al.Date.AddDays(1))
+            totali.stockTot = ultimo.stockNord + ultimo.stockSud + ultimo.stockEstSud + ultimo.stockEstNord
+            Return totali
+        End Function
+
         Private Function Parametri(r As RecordTrasportato) As SqlClient.SqlParameter()
             Return {ParametroSql("@id", r.id), ParametroSql("@giorno", r.giorno.Date), ParametroSql("@fisso", r.fisso),
                     ParametroSql("@prodNord", r.prodNord), ParametroSql("@prodSud", r.prodSud), ParametroSql("@prodEstSud", r.prodEstSud), ParametroSql("@prodEstNord", r.prodEstNord),

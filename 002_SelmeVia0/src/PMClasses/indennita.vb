@@ -23,6 +23,12 @@ Namespace Global.PMClasses
             ''' <summary>The shift leader who gave it; "-1" when none is given.</summary>
             Dim matricolaCapoturno As String
             Dim numeroIndennita As Decimal
+            ''' <summary>For the reports: "cognome nome" of the worker and of the shift leader, the kind's description and amount, the note.</summary>
+            Dim nominativoOperaio As String
+            Dim nominativoCapoturno As String
+            Dim descrizioneIndennita As String
+            Dim importoIndennita As Decimal
+            Dim noteIndennita As String
         End Structure
 
         ''' <summary>The active kinds for the grid: id, descrizione, importo, attivo.</summary>
@@ -97,6 +103,55 @@ Namespace Global.PMClasses
         Public Sub EliminaIndennitaAssegnata(r As recordIndennitaAssegnata)
             utility.EseguiSql("delete from indennita_assegnate where id = @id", ParametroSql("@id", r.id))
         End Sub
+
+        ''' <summary>The allowances given in the days dal to al (times of day ignored), by worker and day.</summary>
+        Public Function GetIndennitaPeriodo(dal As Date, al As Date) As List(Of recordIndennitaAssegnata)
+            Dim elenco As New List(Of recordIndennitaAssegnata)
+            For Each riga As DataRow In utility.LeggiTabella("select a.*, o.cognome, o.nome, c.cognome as cognomeCapoturno, c.nome as nomeCapoturno, i.descrizione, i.importo " &
+                                                             "from indennita_assegnate a join operaio o on o.matricola = a.matricola_operaio join indennita i on i.id = a.id_indennita " &
+                                                             "left join operaio c on c.matricola = a.matricola_capoturno where a.data >= @dal and a.data < @al " &
+                                                             "order by o.cognome, o.nome, a.data, i.descrizione", ParametroSql("@dal", dal.Date), ParametroSql("@al", al.Date.AddDays(1))).Rows
+                elenco.Add(New recordIndennitaAssegnata With {.id = CInt(riga("id")), .data = CDate(riga("data")), .idIndennita = CInt(riga("id_indennita")),
+                    .matricolaOperaio = CStr(riga("matricola_operaio")), .matricolaCapoturno = TestoCampo(riga("matricola_capoturno")),
+                    .numeroIndennita = ImportoCampo(riga("numero_indennita")), .nominativoOperaio = riga("cognome") & " " & riga("nome"),
+                    .nominativoCapoturno = Trim(TestoCampo(riga("cognomeCapoturno")) & " " & TestoCampo(riga("nomeCapoturno"))),
+                    .descrizioneIndennita = TestoCampo(riga("descrizione")), .importoIndennita = ImportoCampo(riga("importo")), .noteIndennita = TestoCampo(riga("note"))})
+            Next
+            Return elenco
+        End Function
+
+        ''' <summary>The allowances given in the days dal to al, one row a worker and kind with their number summed.</summary>
+        Public Function GetSintesiIndennitaPeriodo(dal As Date, al As Date) As List(Of recordIndennitaAssegnata)
+            Return (From r In GetIndennitaPeriodo(dal, al)
+                    Group By r.matricolaOperaio, r.nominativoOperaio, r.idIndennita, r.descrizioneIndennita, r.importoIndennita Into numero = Sum(r.numeroIndennita)
+                    Select New recordIndennitaAssegnata With {.matricolaOperaio = matricolaOperaio, .nominativoOperaio = nominativoOperaio, .idIndennita = idIndennita,
+                        .descrizioneIndennita = descrizioneIndennita, .importoIndennita = importoIndennita, .numeroIndennita = numero}).ToList()
+        End Function
+
+        ''' <summary>The attendance of the worker that day: state and shift.</summary>
+        Public Function GetDettaglioPresenza(giorno As Date, matricola As String) As String
+            Return Dettaglio("select s.descrizione + ' (' + t.nome + ')' from presenza p left join stato_presenza s on s.id_stato = p.stato " &
+                             "left join turno t on t.id = p.turno where p.matricola = @matricola and p.data >= @dal and p.data < @al", giorno, matricola)
+        End Function
+
+        ''' <summary>The work of the worker that day in the shift reports: site, work and hours.</summary>
+        Public Function GetDettaglioLavoro(giorno As Date, matricola As String) As String
+            Return Dettaglio("select c.nome + ' - ' + l.descrizione + ': ' + cast(o.ore as nvarchar(20)) + ' ore' from cdc_operai o join rapportino r on r.id = o.rapportino " &
+                             "join cantiere c on c.id = r.cantiere join lavoro l on l.id = r.lavoro where o.matricola = @matricola and r.data >= @dal and r.data < @al", giorno, matricola)
+        End Function
+
+        ''' <summary>The anomalies recorded for the worker that day: kind, hours:minutes and note.</summary>
+        Public Function GetDettaglioAnomalia(giorno As Date, matricola As String) As String
+            Return Dettaglio("select a.Descrizione + ' ' + cast(isnull(p.Ore, 0) as nvarchar(10)) + ':' + cast(isnull(p.Minuti, 0) as nvarchar(10)) + ' ' + isnull(p.Note, '') " &
+                             "from anomalie_presenze_operai p join anomalie_presenze a on a.Id = p.FK_Anomalia where p.FK_Operaio = @matricola and p.Data >= @dal and p.Data < @al",
+                             giorno, matricola)
+        End Function
+
+        ''' <summary>The texts of the query's first column for the worker and day, joined by "; ".</summary>
+        Private Function Dettaglio(sql As String, giorno As Date, matricola As String) As String
+            Return String.Join("; ", utility.LeggiTabella(sql, ParametroSql("@matricola", matricola), ParametroSql("@dal", giorno.Date),
+                                                          ParametroSql("@al", giorno.Date.AddDays(1))).Rows.Cast(Of DataRow).Select(Function(r) Trim(TestoCampo(r(0)))))
+        End Function
 
         Private Function ParametriAssegnata(r As recordIndennitaAssegnata) As SqlClient.SqlParameter()
             Return {ParametroSql("@id", r.id), ParametroSql("@data", r.data.Date), ParametroSql("@inserimento", r.dataInserimento.Date), ParametroSql("@indennita", r.idIndennita),
