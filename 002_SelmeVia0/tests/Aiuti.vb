@@ -12,6 +12,8 @@
 '         frm.btnSalva.PerformClick()
 '         Assert.Equal({"Inserire il nome del cantiere!"}, messaggi.Testi)
 '     End Using
+' A save dialog (SaveFileDialog) that opens meanwhile is answered with the path in FileDaSalvare,
+' typed as its file name and saved; with none given it is cancelled.
 '
 ' Forms: the tests see their Friend controls; PerformClick does nothing until the form is shown
 ' (frm.Show()); a menu item in a closed drop-down says Visible = False: read Available.
@@ -34,6 +36,7 @@ Public Class RispostaMessaggi
     Implements IDisposable
 
     Public ReadOnly Testi As New List(Of String)
+    Public FileDaSalvare As String
     Private ReadOnly risposte As Queue(Of DialogResult)
     Private WithEvents timer As New Timer With {.Interval = 100}
 
@@ -44,6 +47,13 @@ Public Class RispostaMessaggi
 
     Private Sub timer_Tick(sender As Object, e As EventArgs) Handles timer.Tick
         For Each frm As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If frm.GetType().Name = "DialogForm" AndAlso TypeOf Campo(frm, "owner") Is FileDialog AndAlso frm.Visible Then
+                ' Mono's file dialog: its file name box and its Save/Cancel buttons.
+                Dim dialogo = CType(Campo(frm, "owner"), FileDialog)
+                CType(Campo(dialogo, "fileNameComboBox", GetType(FileDialog)), ComboBox).Text = FileDaSalvare
+                CType(Campo(dialogo, If(FileDaSalvare Is Nothing, "cancelButton", "openSaveButton"), GetType(FileDialog)), Button).PerformClick()
+                Continue For
+            End If
             If frm.GetType().Name <> "MessageBoxForm" OrElse frm.DialogResult <> DialogResult.None Then Continue For
             Testi.Add(Campo(frm, "msgbox_text"))
             ' Mono's buttons read as the names of their DialogResult ("OK", "Yes", "No", ...).
@@ -53,8 +63,8 @@ Public Class RispostaMessaggi
         Next
     End Sub
 
-    Private Shared Function Campo(frm As Form, nome As String) As Object
-        Return frm.GetType().GetField(nome, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm)
+    Private Shared Function Campo(oggetto As Object, nome As String, Optional tipo As Type = Nothing) As Object
+        Return If(tipo, oggetto.GetType()).GetField(nome, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(oggetto)
     End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
