@@ -63,6 +63,17 @@ Public Class frmLettureMacchina
         grdLetture.AutoResizeColumns()
     End Sub
 
+    ''' <summary>
+    ''' Shows the machine and its readings each time frmMacchine opens the form for one.
+    ''' </summary>
+    Private Sub frmLettureMacchina_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        lblMacchina.Text = datiMacchine.GetMacchinaById(dataContext, idMacchinaCorrente).descrizione
+        AggiornaGriglia()
+        SvuotaCampi()
+        DisattivaCampi()
+        ModalitaIniziale()
+    End Sub
+
     'procedure private
     Private Sub cmdNuovo_Click(sender As Object, e As EventArgs) Handles cmdNuovo.Click
         SvuotaCampi()
