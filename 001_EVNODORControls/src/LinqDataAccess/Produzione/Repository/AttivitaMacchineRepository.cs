@@ -1,5 +1,4 @@
 using System.Collections.Generic;
-using System.Data;
 using System.Linq;
 using LinqDataAccess.Produzione.Model;
 
@@ -17,7 +16,7 @@ namespace LinqDataAccess.Produzione.Repository
         /// </summary>
         public void Add(ProduzioneDataModel db, AttivitaMacchine attivita)
         {
-            if (attivita.EntityState == EntityState.Detached)
+            if (DALHelpers.CanAdd(db, attivita))
                 db.AttivitaMacchine.AddObject(attivita);
         }
 

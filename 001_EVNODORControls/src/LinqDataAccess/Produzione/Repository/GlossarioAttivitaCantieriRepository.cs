@@ -1,5 +1,4 @@
 using System.Collections.Generic;
-using System.Data;
 using System.Linq;
 using LinqDataAccess.Produzione.Model;
 
@@ -15,7 +14,7 @@ namespace LinqDataAccess.Produzione.Repository
         /// </summary>
         public void Add(ProduzioneDataModel db, GlossarioAttivitaCantieri attivita)
         {
-            if (attivita.EntityState == EntityState.Detached)
+            if (DALHelpers.CanAdd(db, attivita))
                 db.GlossarioAttivitaCantieri.AddObject(attivita);
         }
 
