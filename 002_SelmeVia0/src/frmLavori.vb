@@ -313,11 +313,11 @@ Public Class frmLavori
                     .battuti = chkBattuti.Checked
                     Dim cdcSelezionato As cdc.elementoCdc = cdcCaricati(cmbCdc.SelectedItem)
                     .cdc = cdcSelezionato.id
-                    .cemento = utility.ConvertiAVirgola(txtCemento.Text)
+                    .cemento = If(chkCemento.Checked, CDbl(utility.ConvertiAVirgola(txtCemento.Text)), 0)
                     .coltivazione = chkColtivazione.Checked
                     .db = utility.ConvertiAVirgola(txtDb.Text)
                     .esplorazione = chkEsplorazione.Checked
-                    .fluidificante = utility.ConvertiAVirgola(txtFluidificante.Text)
+                    .fluidificante = If(chkCemento.Checked, CDbl(utility.ConvertiAVirgola(txtFluidificante.Text)), 0)
                     .manutenzione = chkManutenzione.Checked
                     .officina = chkOfficina.Checked
                     .posizione = 0
