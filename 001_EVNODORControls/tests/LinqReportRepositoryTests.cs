@@ -108,6 +108,10 @@ namespace EVNODORControls.Tests
             Assert.Equal(4, esplorazione.Metri, 6);
             Assert.Equal(10, esplorazione.Tonnellate, 6);
             Assert.Equal(1, esplorazione.Giorni);
+
+            // days count whole, whatever the time of day the caller's pickers hold
+            Assert.Equal(4, new ReportUtilizzoEsplosivoRepository().GetRapportiniByData(LinqDALGlobals.Instance.GetNewProduzioneDataContext(),
+                dal.AddHours(15), dal.AddDays(1).AddHours(8)).Count(x => x.id >= 9001 && x.id <= 9004));
         }
 
         [Fact]

@@ -20,14 +20,22 @@ namespace LinqDataAccess.Produzione.Repository
 
         public DatiPeriodo(ProduzioneDataModel db, DateTime dal, DateTime al)
         {
-            Rapportini = db.rapportino.Where(x => x.data >= dal && x.data <= al).OrderBy(x => x.data).ToList();
+            IQueryable<rapportino> periodo = RapportiniPeriodo(db, dal, al);
+            Rapportini = periodo.OrderBy(x => x.data).ToList();
             Cantieri = db.cantiere.ToDictionary(x => x.id);
             Lavori = db.lavoro.ToDictionary(x => x.id);
             Macchine = db.macchine.ToDictionary(x => x.id);
-            Estrazioni = (from e in db.estrazione join r in db.rapportino on e.rapportino equals r.id
-                          where r.data >= dal && r.data <= al select e).ToList().ToLookup(x => x.rapportino);
-            Ripiene = (from e in db.ripiena join r in db.rapportino on e.rapportino equals r.id
-                       where r.data >= dal && r.data <= al select e).ToList().ToLookup(x => x.rapportino);
+            Estrazioni = (from e in db.estrazione join r in periodo on e.rapportino equals r.id select e).ToList().ToLookup(x => x.rapportino);
+            Ripiene = (from e in db.ripiena join r in periodo on e.rapportino equals r.id select e).ToList().ToLookup(x => x.rapportino);
+        }
+
+        /// <summary>
+        /// The reports of the days dal to al, both included whatever their time of day.
+        /// </summary>
+        public static IQueryable<rapportino> RapportiniPeriodo(ProduzioneDataModel db, DateTime dal, DateTime al)
+        {
+            DateTime inizio = dal.Date, fine = al.Date.AddDays(1);
+            return db.rapportino.Where(x => x.data >= inizio && x.data < fine);
         }
 
         /// <summary>
@@ -113,7 +121,8 @@ namespace LinqDataAccess.Produzione.Repository
 
         public static IList<avanzamento_galleria> Avanzamenti(ProduzioneDataModel db, DateTime dal, DateTime al)
         {
-            return db.avanzamento_galleria.Where(x => x.Dal <= al && x.Al >= dal && x.FK_Cantiere != null).ToList();
+            DateTime inizio = dal.Date, fine = al.Date.AddDays(1);
+            return db.avanzamento_galleria.Where(x => x.Dal < fine && x.Al >= inizio && x.FK_Cantiere != null).ToList();
         }
     }
 

@@ -17,10 +17,11 @@ namespace LinqDataAccess.Produzione.Repository
         /// </summary>
         public void CheckTonnellateBenna(ProduzioneDataModel db, DateTime dal, DateTime al)
         {
+            IQueryable<rapportino> periodo = DatiPeriodo.RapportiniPeriodo(db, dal, al);
             var righe = (from e in db.estrazione
-                         join r in db.rapportino on e.rapportino equals r.id
+                         join r in periodo on e.rapportino equals r.id
                          join m in db.macchine on e.pala equals (int?)m.id
-                         where r.data >= dal && r.data <= al && e.tonnellateBenna == 0 && m.tonnellate != null && m.tonnellate > 0
+                         where e.tonnellateBenna == 0 && m.tonnellate != null && m.tonnellate > 0
                          select new { e, m.tonnellate }).ToList();
             foreach (var riga in righe)
                 riga.e.tonnellateBenna = riga.tonnellate.Value;

@@ -14,7 +14,7 @@ namespace LinqDataAccess.Produzione.Repository
         {
             Dictionary<int, cantiere> cantieri = db.cantiere.ToDictionary(x => x.id);
             double metri = 0;
-            foreach (rapportino r in db.rapportino.Where(x => x.data >= dal && x.data <= al && x.metri_scavo != null))
+            foreach (rapportino r in DatiPeriodo.RapportiniPeriodo(db, dal, al).Where(x => x.metri_scavo != null))
             {
                 cantiere c;
                 cantieri.TryGetValue(r.cantiere, out c);

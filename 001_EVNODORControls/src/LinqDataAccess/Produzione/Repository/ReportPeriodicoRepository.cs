@@ -23,14 +23,11 @@ namespace LinqDataAccess.Produzione.Repository
         public IDictionary<DateTime, GiornoReportPeriodico> GetDatiReportPeriodico(ProduzioneDataModel db, DateTime dal, DateTime al)
         {
             DatiPeriodo dati = new DatiPeriodo(db, dal, al);
-            ILookup<int, cdc_operai> operai = (from o in db.cdc_operai join r in db.rapportino on o.rapportino equals r.id
-                                               where r.data >= dal && r.data <= al select o).ToList().ToLookup(x => x.rapportino);
-            ILookup<int?, utilizzo_macchine> macchine = (from u in db.utilizzo_macchine join r in db.rapportino on u.rapportino equals r.id
-                                                         where r.data >= dal && r.data <= al select u).ToList().ToLookup(x => x.rapportino);
-            ILookup<int?, utilizzo_materiale> materiali = (from u in db.utilizzo_materiale join r in db.rapportino on u.rapportino equals r.id
-                                                           where r.data >= dal && r.data <= al select u).ToList().ToLookup(x => x.rapportino);
-            ILookup<int?, utilizzo_esplosivo> esplosivi = (from u in db.utilizzo_esplosivo join r in db.rapportino on u.rapportino equals r.id
-                                                           where r.data >= dal && r.data <= al select u).ToList().ToLookup(x => x.rapportino);
+            IQueryable<rapportino> periodo = DatiPeriodo.RapportiniPeriodo(db, dal, al);
+            ILookup<int, cdc_operai> operai = (from o in db.cdc_operai join r in periodo on o.rapportino equals r.id select o).ToList().ToLookup(x => x.rapportino);
+            ILookup<int?, utilizzo_macchine> macchine = (from u in db.utilizzo_macchine join r in periodo on u.rapportino equals r.id select u).ToList().ToLookup(x => x.rapportino);
+            ILookup<int?, utilizzo_materiale> materiali = (from u in db.utilizzo_materiale join r in periodo on u.rapportino equals r.id select u).ToList().ToLookup(x => x.rapportino);
+            ILookup<int?, utilizzo_esplosivo> esplosivi = (from u in db.utilizzo_esplosivo join r in periodo on u.rapportino equals r.id select u).ToList().ToLookup(x => x.rapportino);
             Dictionary<int, string> nomiMateriali = db.materiale.ToDictionary(x => x.id, x => x.descrizione);
             Dictionary<int, string> nomiEsplosivi = db.esplosivo.ToDictionary(x => x.id, x => x.descrizione);
 

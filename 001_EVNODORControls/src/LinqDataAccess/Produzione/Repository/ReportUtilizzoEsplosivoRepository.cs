@@ -8,11 +8,11 @@ namespace LinqDataAccess.Produzione.Repository
     public class ReportUtilizzoEsplosivoRepository
     {
         /// <summary>
-        /// The reports of the period, both bounds included; the caller orders and filters further.
+        /// The reports of the days dal to al, both included; the caller orders and filters further.
         /// </summary>
         public IQueryable<rapportino> GetRapportiniByData(ProduzioneDataModel db, DateTime dal, DateTime al)
         {
-            return db.rapportino.Where(x => x.data >= dal && x.data <= al);
+            return DatiPeriodo.RapportiniPeriodo(db, dal, al);
         }
 
         public IEnumerable<cantiere> GetCantieri(ProduzioneDataModel db)
