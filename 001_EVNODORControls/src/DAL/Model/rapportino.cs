@@ -504,8 +504,8 @@ namespace EVNODOR.Controls.DAL.Model {
         }
     
         /// <summary>
-        /// The operaio reference carries no scalar foreign-key property on this class. The link
-        /// exists only through the FK_rapportino_operaio association.
+        /// The operaio reference is the shift leader: capoturno holds its matricola, the
+        /// foreign-key value of the FK_rapportino_operaio association.
         /// </summary>
         [XmlIgnoreAttribute()]
         [SoapIgnoreAttribute()]
