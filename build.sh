@@ -60,7 +60,12 @@ italian() { LANG=it_IT.UTF-8 LC_ALL=it_IT.UTF-8 "$@"; }
 
 run_tests() {
   local wrap=(); [ -z "${DISPLAY:-}" ] && wrap=(xvfb-run -a -s "-screen 0 1280x1024x24")
-  DOTNET_CLI_UI_LANGUAGE=en italian "${wrap[@]}" dotnet test SelmeVia0.sln --no-build -nologo
+  # One test project after the other: both use the same database.
+  local rc=0 t
+  for t in 001_EVNODORControls/tests/*.csproj 002_SelmeVia0/tests/*.vbproj; do
+    DOTNET_CLI_UI_LANGUAGE=en italian "${wrap[@]}" dotnet test "$t" --no-build -nologo || rc=1
+  done
+  return $rc
 }
 
 start() {
