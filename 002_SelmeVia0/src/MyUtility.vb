@@ -82,8 +82,9 @@ Namespace MyUtility
         End Function
 
         ''' <summary>A number typed by the user, with a comma as decimal separator, as the Italian
-        ''' settings read it.</summary>
+        ''' settings read it; an empty field, which some forms allow, is 0.</summary>
         Public Function ConvertiAVirgola(testo As String) As String
+            If testo.Trim() = "" Then Return "0"
             Return testo.Replace(".", ",")
         End Function
 
