@@ -646,7 +646,7 @@ Public Class frmReportKPI
             'SUD ESTENSIONE
             'Dati per le tonnellate scavo rampe
             datiSterilePeriodo = datiSterile.TotaleSterile(opzioni.dataInizio, opzioni.dataFine, 3, CInt(nudCoefficiente.Value))
-            datiStatistichePeriodo = datiStatistichePersonale.getGiornateOperaiEstrazione(opzioni.dataInizio, opzioni.dataFine, 3)
+            datiStatistichePeriodo = datiStatistichePersonale.getGiornateOperaiScavo(opzioni.dataInizio, opzioni.dataFine, 3)
             variabile1 = datiStatistichePeriodo.totale
             fileLog.WriteLine("Tonnellate scavo rampe sud estensione: " & datiSterilePeriodo.scavoRampeEstSud)
             variabile1 = datiStatistichePeriodo.totale

@@ -91,9 +91,9 @@ Namespace Global.PMClasses
             Return Giornate(dal, al, filtro, Function(r) r.battuti)
         End Function
 
-        ''' <summary>Worker shifts of the ramps (the work's or the site's flag).</summary>
-        Public Function getGiornateOperaiScavo(dal As Date, al As Date) As dettaglioGiornate
-            Return Giornate(dal, al, -1, Function(r) r.rampe AndAlso Not r.esplorazione)
+        ''' <summary>Worker shifts of the ramps (the work's or the site's flag). filtro: -1 every zone, else that zone alone.</summary>
+        Public Function getGiornateOperaiScavo(dal As Date, al As Date, Optional filtro As Integer = -1) As dettaglioGiornate
+            Return Giornate(dal, al, filtro, Function(r) r.rampe AndAlso Not r.esplorazione)
         End Function
 
         Public Function getGiornateOperaiEsplorazione(dal As Date, al As Date) As dettaglioGiornate
