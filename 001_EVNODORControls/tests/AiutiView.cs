@@ -68,9 +68,10 @@ namespace EVNODOR.Controls.Tests
             grd.CurrentCell = grd.Rows.Cast<DataGridViewRow>().First(r => Equals(r.Cells[colonna].Value, valore)).Cells[colonna];
         }
 
-        protected int Conta(string sql, params object[] valori)
+        /// <summary>The value of the first column of the single row the SQL reads ({0}, {1}, ... are the values).</summary>
+        protected T Valore<T>(string sql, params object[] valori)
         {
-            return db.ExecuteStoreQuery<int>(sql, valori).Single();
+            return db.ExecuteStoreQuery<T>(sql, valori).Single();
         }
 
         public virtual void Dispose()
