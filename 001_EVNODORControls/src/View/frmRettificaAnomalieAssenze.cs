@@ -60,6 +60,8 @@ namespace EVNODOR.Controls.View
         {
             cmbCapoturno.SelectedIndex = -1;
             cmbOperaio.SelectedIndex = -1;
+            // A combo bound to a table takes the first row again after the first -1.
+            cmbTipoAssenza.SelectedIndex = -1;
             cmbTipoAssenza.SelectedIndex = -1;
             nudOre.Value = 0;
             nudMinuti.Value = 0;
