@@ -8,8 +8,9 @@ Public Module mdlVariabili
     ''' <summary>Set by the log-in from utenti.responsabile_produzione.</summary>
     Public IsResponsabileProduzione As Boolean
 
-    ''' <summary>Points the program at the database of My.Settings, or at the port and catalog in
-    ''' PM_TDS_PORT / PM_CATALOG when they are set (the start script and the tests set them).</summary>
+    ''' <summary>Points utility and both data layers at the database of My.Settings, or at the port and
+    ''' catalog in PM_TDS_PORT / PM_CATALOG when they are set (the start script and the tests set
+    ''' them). Runs before the first query: ControlsDALGlobals keeps the first settings it reads.</summary>
     Public Sub ImpostaConnessione()
         Dim server As String = My.Settings.ServerName
         Dim catalogo As String = My.Settings.Catalog
@@ -17,6 +18,12 @@ Public Module mdlVariabili
         If Environ("PM_CATALOG") <> "" Then catalogo = Environ("PM_CATALOG")
         utility.StringaConnessione = New SqlClient.SqlConnectionStringBuilder With {.DataSource = server,
             .InitialCatalog = catalogo, .UserID = My.Settings.User, .Password = My.Settings.Password}.ConnectionString
+        With EVNODOR.Controls.DAL.ControlsDALGlobals.Instance
+            .ServerName = server : .Catalog = catalogo : .User = My.Settings.User : .Password = My.Settings.Password
+        End With
+        With LinqDataAccess.LinqDALGlobals.Instance
+            .ServerName = server : .Catalog = catalogo : .User = My.Settings.User : .Password = My.Settings.Password
+        End With
     End Sub
 
     ''' <summary>What the user chose in frmNuovoReport, handed to frmElaborazione and back.</summary>

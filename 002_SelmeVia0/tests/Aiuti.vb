@@ -5,9 +5,10 @@
 ' (mdlVariabili.ImpostaConnessione: PM_TDS_PORT / PM_CATALOG from the environment when set, else
 ' My.Settings), so every form runs against the real database through the SQL Server stand-in.
 '
-' Message boxes: wrap what may call MsgBox/MessageBox in a RispostaMessaggi made on the test's
-' thread. Every message box that opens meanwhile is recorded in Testi and answered: with the next
-' of the answers given (DialogResult.Yes, .No, .Cancel, ...), else with its first button (OK/Yes).
+' Message boxes: wrap what may call MsgBox/MessageBox, even by mistake (a box left unanswered
+' blocks the whole run), in a RispostaMessaggi made on the test's thread. Every message box that
+' opens meanwhile is recorded in Testi and answered: with the next of the answers given
+' (DialogResult.Yes, .No, .Cancel, ...), else with its first button (OK/Yes).
 '     Using messaggi As New RispostaMessaggi(DialogResult.No)
 '         frm.btnSalva.PerformClick()
 '         Assert.Equal({"Inserire il nome del cantiere!"}, messaggi.Testi)

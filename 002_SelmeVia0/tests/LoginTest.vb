@@ -33,7 +33,8 @@ Public Class LoginTest
         mdlVariabili.utility.EseguiSql("insert into utenti (utente, password, responsabile_produzione, responsabile_personale) values ('capoturno', @password, 0, 0)",
                                        New SqlParameter("@password", ControlsDALGlobals.GetHashString("turno")))
         mdlVariabili.IsResponsabileProduzione = True
-        Using frm = Accedi("capoturno", "turno")
+        Using messaggi As New RispostaMessaggi, frm = Accedi("capoturno", "turno")
+            Assert.Empty(messaggi.Testi)
             Assert.Equal(DialogResult.OK, frm.DialogResult)
         End Using
         Assert.False(mdlVariabili.IsResponsabileProduzione)
