@@ -966,6 +966,9 @@ Public Class frmRapportini
             Next
 
             'Carica i dati nella griglia 
+            ' Bound again from Nothing: the grid bound above, while the table had no columns yet,
+            ' does not make its columns from the ones added since (Mono).
+            grdRapportini.DataSource = Nothing
             grdRapportini.DataSource = tab
             ' Hidden columns: 2 settimana, 4 matCapoturno, 8 coefficiente. The id stays visible.
             grdRapportini.Columns(0).Visible = True

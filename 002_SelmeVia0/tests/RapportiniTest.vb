@@ -211,9 +211,12 @@ Public Class RapportiniTest
     ''' <summary>frmRapportini listing the test day, the calendar set at 15:00 and closed.</summary>
     Private Shared Function ApriGiorno() As frmRapportini
         Dim frm = Predefinito(Of frmRapportini)()
-        frm.Show()
-        Ctl(Of DateTimePicker)(frm, "selData").Value = Giorno.AddHours(15)
-        Chiama(frm, "selData_CloseUp")
+        Using messaggi As New RispostaMessaggi()
+            frm.Show()
+            Ctl(Of DateTimePicker)(frm, "selData").Value = Giorno.AddHours(15)
+            Chiama(frm, "selData_CloseUp")
+            Assert.Empty(messaggi.Testi)
+        End Using
         Return frm
     End Function
 
@@ -222,15 +225,21 @@ Public Class RapportiniTest
         Dim frm = ApriGiorno()
         Dim grd = Ctl(Of DataGridView)(frm, "grdRapportini")
         grd.CurrentCell = Riga(grd, 9001).Cells(1)
-        Chiama(frm, "grdRapportini_DoubleClick")
+        Using messaggi As New RispostaMessaggi()
+            Chiama(frm, "grdRapportini_DoubleClick")
+            Assert.Empty(messaggi.Testi)
+        End Using
         Return frm
     End Function
 
     ''' <summary>The details tab of report 9001, then one section's "Modifica dati...".</summary>
     Private Shared Function ApriSezione(pulsante As String) As frmModDettagliProd
         Dim frm = ApriRapportino()
-        Ctl(Of TabControl)(frm, "TabControl1").SelectedIndex = 1
-        Chiama(frm, pulsante & "_Click")
+        Using messaggi As New RispostaMessaggi()
+            Ctl(Of TabControl)(frm, "TabControl1").SelectedIndex = 1
+            Chiama(frm, pulsante & "_Click")
+            Assert.Empty(messaggi.Testi)
+        End Using
         Return Predefinito(Of frmModDettagliProd)()
     End Function
 

@@ -58,7 +58,7 @@ Namespace Global.PMControls
         Protected Function Tendina(etichetta As String, descrizione As String, sql As String, ParamArray parametri() As SqlParameter) As ComboBox
             Dim cmb As New ComboBox With {.DropDownStyle = ComboBoxStyle.DropDownList}
             Riempi(cmb, utility.LeggiTabella(sql, parametri))
-            cmb.SelectedIndex = cmb.Items.IndexOf(descrizione)
+            cmb.SelectedIndex = If(descrizione Is Nothing, -1, cmb.Items.IndexOf(descrizione))
             Return Campo(etichetta, cmb)
         End Function
 
