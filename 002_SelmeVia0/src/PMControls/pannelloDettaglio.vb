@@ -26,7 +26,8 @@ Namespace Global.PMControls
             Me.scheda = scheda
             BorderStyle = BorderStyle.FixedSingle
             Size = New Size(270, 170)
-            griglia.Dock = DockStyle.Fill
+            griglia.Dock = DockStyle.Top
+            griglia.AutoSize = True
             griglia.ColumnCount = 2
             griglia.ColumnStyles.Add(New ColumnStyle(SizeType.Percent, 45))
             griglia.ColumnStyles.Add(New ColumnStyle(SizeType.Percent, 55))

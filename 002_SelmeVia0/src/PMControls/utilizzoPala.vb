@@ -26,6 +26,7 @@ Namespace Global.PMControls
                        bianco As Double, grigio As Double, doc As Double, sterile As Double, sterileTalcoso As Double,
                        ore As Double, tonnellate As Double)
             MyBase.New("estrazione", id, idRapportino, scheda)
+            Size = New Size(280, 330)
             Me.tonnellate = tonnellate
             Titolo("Pala")
             cmbPala = Tendina("Pala", descPala, "select id, descrizione from macchine where tipo = @tipo and (attiva = @attiva or descrizione = @descrizione) order by descrizione",
