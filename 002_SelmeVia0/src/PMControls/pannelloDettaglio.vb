@@ -26,7 +26,8 @@ Namespace Global.PMControls
             Me.scheda = scheda
             BorderStyle = BorderStyle.FixedSingle
             Size = New Size(270, 170)
-            griglia.Dock = DockStyle.Fill
+            griglia.Dock = DockStyle.Top
+            griglia.AutoSize = True
             griglia.ColumnCount = 2
             griglia.ColumnStyles.Add(New ColumnStyle(SizeType.Percent, 45))
             griglia.ColumnStyles.Add(New ColumnStyle(SizeType.Percent, 55))
@@ -58,7 +59,7 @@ Namespace Global.PMControls
         Protected Function Tendina(etichetta As String, descrizione As String, sql As String, ParamArray parametri() As SqlParameter) As ComboBox
             Dim cmb As New ComboBox With {.DropDownStyle = ComboBoxStyle.DropDownList}
             Riempi(cmb, utility.LeggiTabella(sql, parametri))
-            cmb.SelectedIndex = cmb.Items.IndexOf(descrizione)
+            cmb.SelectedIndex = If(descrizione Is Nothing, -1, cmb.Items.IndexOf(descrizione))
             Return Campo(etichetta, cmb)
         End Function
 
