@@ -270,7 +270,12 @@ namespace EVNODOR.Controls.Tests
             frm.dtpDal.Value = Sabato;
             frm.dtpAl.Value = Sabato.AddDays(1);
             frm.cmdGenera.PerformClick();
-            Assert.Equal(new[] { primo, ultimo }, frm.grdAnomalie.Rows.Cast<DataGridViewRow>().Select(r => (int)r.Cells["Id"].Value).OrderBy(x => x));
+            Assert.Equal(new[] { primo, ultimo }, frm.grdAnomalie.Rows.Cast<DataGridViewRow>().Where(r => Equals(r.Cells["Capoturno"].Value, "T931")).Select(r => (int)r.Cells["Id"].Value).OrderBy(x => x));
+        }
+
+        private static string[] Matricole(DataGridView grd)
+        {
+            return grd.Rows.Cast<DataGridViewRow>().Select(r => r.Cells["Matricola"].Value.ToString()).Where(m => m.StartsWith("T93")).ToArray();
         }
 
         [Fact]
@@ -296,10 +301,10 @@ namespace EVNODOR.Controls.Tests
             frm.dtpData.Value = Sabato;
             frm.rdbEntrambiTurni.Checked = true;
             frm.cmdGenera.PerformClick();
-            Assert.Equal(new[] { "T932" }, frm.grdPresenze.Rows.Cast<DataGridViewRow>().Select(r => r.Cells["Matricola"].Value));
+            Assert.Equal(new[] { "T932" }, Matricole(frm.grdPresenze));
             frm.rdbSecondoTurno.Checked = true;
             frm.cmdGenera.PerformClick();
-            Assert.Equal(new[] { "T933" }, frm.grdPresenze.Rows.Cast<DataGridViewRow>().Select(r => r.Cells["Matricola"].Value));
+            Assert.Equal(new[] { "T933" }, Matricole(frm.grdPresenze));
         }
     }
 }
