@@ -10,7 +10,6 @@ Imports SelmeVia._0
 Public Class ElenchiTests
     Implements IDisposable
 
-    Private Const AspettaFrmMain = "frmRipristina and frmMateriali build once frmMain does"
 
     Public Sub Dispose() Implements IDisposable.Dispose
         ChiudiForm()
@@ -69,7 +68,7 @@ Public Class ElenchiTests
         Assert.DoesNotContain(nome, Mostrati(frm, s))
     End Sub
 
-    <Theory(Skip:=AspettaFrmMain), MemberData(NameOf(Elenchi), True, MemberType:=GetType(AiutiElenchi))>
+    <Theory, MemberData(NameOf(Elenchi), True, MemberType:=GetType(AiutiElenchi))>
     Public Sub Ripristina(form As String)
         Dim s = Scheda(form), nome = NomeNuovo("Eliminato")
         InserisciRiga(s, nome, False)
@@ -106,7 +105,7 @@ Public Class ElenchiTests
         Assert.Equal(prima, Contenuto(s.Tabella))
     End Sub
 
-    <Fact(Skip:=AspettaFrmMain)>
+    <Fact>
     Public Sub EsportaIMaterialiInUnFile()
         Dim s = Scheda("frmMateriali"), nome = NomeNuovo("Esportato")
         InserisciRiga(s, nome, True)

@@ -80,7 +80,7 @@ Namespace Global.PMControls
         ''' <summary>The number typed (comma or dot), Nothing when the box is empty or holds no number.</summary>
         Protected Shared Function Numero(casella As TextBox) As Object
             Dim testo As String = utility.ConvertiAVirgola(casella.Text.Trim)
-            If Not IsNumeric(testo) Then Return Nothing
+            If casella.Text.Trim = "" OrElse Not IsNumeric(testo) Then Return Nothing
             Return CDbl(testo)
         End Function
 
