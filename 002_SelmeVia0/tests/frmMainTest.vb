@@ -39,4 +39,14 @@ Public Class frmMainTest
             Assert.Contains(frm.MdiChildren, Function(f) TypeOf f Is AboutPM)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub LaPartenzaAggiungeLaChiaveDeiPermessiSeManca()
+        Const conta = "SELECT count(*) FROM INFORMATION_SCHEMA.REFERENTIAL_CONSTRAINTS WHERE CONSTRAINT_NAME ='FK_permessi_operaio'"
+        If CInt(utility.LeggiValore(conta)) > 0 Then utility.EseguiSql("ALTER TABLE [dbo].[permessi] DROP CONSTRAINT [FK_permessi_operaio]")
+        Assert.Equal(0, CInt(utility.LeggiValore(conta)))
+        Using frm = ApriMain(True)
+            Assert.Equal(1, CInt(utility.LeggiValore(conta)))
+        End Using
+    End Sub
 End Class

@@ -137,6 +137,7 @@ static class Tsql
     {
         if (!starters.Any(t.Is) || notAfter.Any(current[^1].Is)) return false;
         if (t.Is("SET")) return !current[0].Is("UPDATE");
+        if (t.Is("DROP")) return !current[0].Is("ALTER");
         if (t.Is("SELECT")) return !current[0].Is("INSERT") || current.Any(x => x.Is("VALUES"));
         return true;
     }

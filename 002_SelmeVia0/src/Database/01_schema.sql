@@ -670,7 +670,6 @@ ALTER TABLE [dbo].[anomalie_presenze_operai] ADD CONSTRAINT [FK_anomalie_presenz
 ALTER TABLE [dbo].[anomalie_presenze_operai] ADD CONSTRAINT [FK_anomalie_presenze_operai_operaio] FOREIGN KEY ([FK_Capoturno]) REFERENCES [dbo].[operaio] ([matricola])
 ALTER TABLE [dbo].[indennita_assegnate] ADD CONSTRAINT [FK_indennita_assegnate_indennita] FOREIGN KEY ([id_indennita]) REFERENCES [dbo].[indennita] ([id])
 ALTER TABLE [dbo].[indennita_assegnate] ADD CONSTRAINT [FK_indennita_assegnate_operaio] FOREIGN KEY ([matricola_operaio]) REFERENCES [dbo].[operaio] ([matricola])
-ALTER TABLE [dbo].[permessi] ADD CONSTRAINT [FK_permessi_operaio] FOREIGN KEY ([capoturno]) REFERENCES [dbo].[operaio] ([matricola])
 GO
 
 ALTER TABLE [dbo].[avanzamento_galleria] ADD CONSTRAINT [FK_avanzamento_galleria_cantiere] FOREIGN KEY ([FK_Cantiere]) REFERENCES [dbo].[cantiere] ([id])
