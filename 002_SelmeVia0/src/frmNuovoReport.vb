@@ -505,7 +505,7 @@ Public Class frmNuovoReport
             range = "A3"
             offset = "C3"
 
-            wSheet.Cells(3, 2) = "Consumi materiali per centro di costo"
+            wSheet.Cells(3, 1) = "Consumi materiali per centro di costo"
             selection = wSheet(range, offset)
             selection.Merge()
             selection.Font.Size += 4
@@ -1658,9 +1658,10 @@ Public Class frmNuovoReport
     End Sub
 
     ''' <summary>
-    ''' Runs only when the calendar dropdown closes, not when the date is typed.
+    ''' Runs when the calendar dropdown closes and whenever the start changes: Mono's picker never
+    ''' raises CloseUp, and without this the end could not leave the month the form opened in.
     ''' </summary>
-    Private Sub dataInizio_CloseUp(ByVal sender As Object, ByVal e As System.EventArgs) Handles dataInizio.CloseUp
+    Private Sub dataInizio_CloseUp(ByVal sender As Object, ByVal e As System.EventArgs) Handles dataInizio.CloseUp, dataInizio.ValueChanged
         ' MinDate is set before the new value, so the end can never be earlier than the start.
         dataFine.MinDate = dataInizio.Value
         'porta la data fine a data inizio +1 mese -1 giorno

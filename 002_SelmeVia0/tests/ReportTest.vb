@@ -116,8 +116,8 @@ Public Class ReportTest
     Public Sub NuovoReport_OgniFoglio_ConIDatiDelPeriodo()
         Dim frm As New frmNuovoReport
         frm.Show()
+        ' The end may go back to the start's month only once the start has moved (ValueChanged: Mono raises no CloseUp).
         frm.dataInizio.Value = G1
-        Chiama(frm, "dataInizio_CloseUp")
         frm.dataFine.Value = G2
         For Each chk In {frm.chkDettaglioProd, frm.chkStatPersonale, frm.chkConsumiCdc, frm.chkOreOperaiLavoro, frm.chkDettaglioProduzione, frm.chkDettaglioPersonale,
                          frm.chkDettaglioMacchine, frm.chkDettaglioMateriali, frm.chkReportHSE, frm.chkMetriTopografi}
@@ -143,6 +143,7 @@ Public Class ReportTest
                      Celle(statistiche, "A5", "B5", "A6", "B6", "A7", "B7", "A8", "A9", "B9"))
         Dim consumi = libro.GetSheet("Consumi cdc")
         Assert.Equal(New Object() {"Cdc: C1", "Subledger: S1", "M1", "Cemento R", 100.0, "kg"}, Celle(consumi, "A4", "A5", "A7", "B7", "C7", "D7"))
+        Assert.Equal("Consumi materiali per centro di costo", Cella(consumi, "A3"))
         ' 1000 l: 60% by talc (70 t Nord on S1, 30 t Sud on S2), 20% to the backfill (S1), 10% to the ramps (S1).
         Dim gasolio = libro.GetSheet("Gasolio")
         Assert.Equal(720.0, Cella(gasolio, "B" & Riga(gasolio, "Subledger: S1") + 1))
@@ -153,21 +154,22 @@ Public Class ReportTest
     End Sub
 
     <Fact>
-    Public Sub NuovoReport_NullaScelto_FineAvantiInizio_SoloRiepilogoVuoto()
+    Public Sub NuovoReport_NullaScelto_FineSegueInizio_SoloRiepilogo()
         Dim frm As New frmNuovoReport
         frm.Show()
         frm.dataInizio.Value = G1
-        Chiama(frm, "dataInizio_CloseUp")
         frm.dataFine.Value = G1
-        ' The start typed, not picked: the end stays before it.
+        ' A start after the end: the end follows it, to a month on, and never stays before it.
         frm.dataInizio.Value = G2
+        Assert.Equal(G2.AddMonths(1).AddDays(-1), frm.dataFine.Value)
         Using messaggi As New RispostaMessaggi With {.FileDaSalvare = salvato}
             frm.cmdCrea.PerformClick()
             Attendi(Function() frm.cmdCrea.Enabled)
         End Using
         Dim libro = Me.Libro()
         Assert.Equal(1, libro.NumberOfSheets)
-        Assert.Equal(New Object() {0.0, 0.0, 0.0}, {"D8", "D15", "C38"}.Select(Function(c) Cella(libro.GetSheet("Riepilogo produzione"), c)))
+        ' From 3 March: the Nord cultivation of the 2nd left out, the Est. Sud ramp in.
+        Assert.Equal(New Object() {0.0, 0.0, 60.0}, {"D8", "D15", "F23"}.Select(Function(c) Cella(libro.GetSheet("Riepilogo produzione"), c)))
     End Sub
 
     <Fact>
@@ -234,6 +236,13 @@ Public Class ReportTest
         frm.Show()
         frm.dtpInizio.Value = G1
         frm.dtpFine.Value = G2
+        ' Every report: one Nord period, its backfill report's 10 t of waste in, closed by the next site ("-").
+        Using messaggi As New RispostaMessaggi With {.FileDaSalvare = salvato}
+            frm.cmdCreaReport.PerformClick()
+        End Using
+        Dim tutti = Libro().GetSheetAt(0)
+        Assert.Equal(New Object() {"Nord R [9301]", 1.0, 25.0, 70.0, 120.0, "-", ""}, Celle(tutti, "A2", "B2", "E2", "F2", "G2", "I2", "A3"))
+        IO.File.Delete(salvato)
         frm.chkFiltraEsplosivo.Checked = True
         frm.cmbEsplosivo.SelectedIndex = frm.cmbEsplosivo.Items.IndexOf("Esplosivo R")
         Using messaggi As New RispostaMessaggi With {.FileDaSalvare = salvato}

@@ -197,6 +197,8 @@ namespace EVNODOR.Controls.Helpers
                     cantiereRifPeriodo = rapportino.cantiere1;
 
                     inPeriodo = true;
+                    // A change flagged while no period was open (the first report) closes nothing.
+                    cambioPrecedenzaEsplosivo = false;
                     primaVolta = false;
 
                     counterPeriodi++;
