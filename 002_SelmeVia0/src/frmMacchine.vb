@@ -289,6 +289,7 @@ Public Class frmMacchine
         macchinaNuova.tipo = cmbTipo.SelectedItem
         macchinaNuova.visibileCapiturno = chkVisibileCapiturno.Checked
         macchinaNuova.visibileOfficina = chkVisibileOfficina.Checked
+        macchinaNuova.specificaAttivita = chkSpecificaAttivita.Checked
         Try
             datiMacchine.InserisciMacchina(macchinaNuova)
             'associazione delle attività

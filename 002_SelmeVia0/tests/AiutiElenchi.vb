@@ -224,6 +224,16 @@ Public Module AiutiElenchi
                            Imposta(f, "txtCaratteristica", "12,5")
                        End Sub,
             .Sbaglia = Sub(f) Imposta(f, "txtCaratteristica", "12,5"), .Messaggio = "Specificare il tipo del mezzo.", .Controlla = Sub(riga) Assert.Equal(12.5, CDbl(riga("portata")))},
+        New SchedaElenco With {.Form = "frmAttivitaMacchine", .Tabella = "AttivitaMacchine", .ColonnaId = "Id", .ColonnaNome = "Descrizione", .ColonnaAttivo = "Attiva",
+            .NuovaRiga = "insert into AttivitaMacchine (Descrizione, Attiva) values (@nome, @attivo)",
+            .Griglia = "grdAttivita", .ColonnaGriglia = "descrizione", .CampoNome = "txtDescrizione",
+            .Compila = Sub(f) Imposta(f, "chkAvanzamento", True), .Controlla = Sub(riga) Assert.True(CBool(riga("ConteggiaAvanzamento"))),
+            .Sbaglia = Sub(f) Imposta(f, "txtDescrizione", ""), .Messaggio = "Inserire la descrizione!"},
+        New SchedaElenco With {.Form = "frmGlossarioAttivitaCantieri", .Tabella = "GlossarioAttivitaCantieri", .ColonnaId = "Id", .ColonnaNome = "Nome", .ColonnaAttivo = "Attiva",
+            .NuovaRiga = "insert into GlossarioAttivitaCantieri (Nome, Attiva) values (@nome, @attivo)",
+            .Griglia = "grdAttivita", .ColonnaGriglia = "descrizione", .CampoNome = "txtNome",
+            .Compila = Sub(f)
+                       End Sub, .Sbaglia = Sub(f) Imposta(f, "txtNome", ""), .Messaggio = "Inserire il nome!"},
         New SchedaElenco With {.Form = "frmOperai", .Tabella = "operaio", .ColonnaId = "matricola", .ColonnaNome = "cognome",
             .NuovaRiga = "insert into operaio (matricola, cognome, nome, turno, capoturno, attivo) values (@id, @nome, 'Prova', 9001, 0, @attivo)",
             .NuovoId = Function() Guid.NewGuid().ToString("N").Substring(0, 4),

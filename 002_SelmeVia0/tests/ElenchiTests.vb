@@ -3,8 +3,8 @@ Imports SelmeVia._0
 ''' <summary>
 ''' The jobs of the list forms (Gestione Elenchi), each through the real form against the database:
 ''' add, change, delete, restore through frmRipristina, and a mistake the form refuses. The forms are
-''' described in AiutiElenchi.Schede; each theory runs on those in the build. Restoring and the
-''' export wait for frmRipristina and frmMateriali, which build once frmMain does: then drop Skip.
+''' described in AiutiElenchi.Schede; each theory runs on every one of them. Then the export and
+''' the import of materials, and the activities tied to a machine.
 ''' </summary>
 <Collection("BancaDati")>
 Public Class ElenchiTests
@@ -73,11 +73,25 @@ Public Class ElenchiTests
         Dim s = Scheda(form), nome = NomeNuovo("Eliminato")
         InserisciRiga(s, nome, False)
         Dim frm = Apri(form)
-        Clic(frm, "cmdRipristina")
-        Dim ripristina = Predefinita("frmRipristina")
-        Dim voci = Controllo(Of CheckedListBox)(ripristina, "lstElementi")
-        voci.SetItemChecked(voci.Items.IndexOf(s.Voce(nome)), True)
-        Gestore(ripristina, "cmdRipristina_Click")
+        ' frmRipristina opens beside most lists, as a dialog beside the activity lists: it is answered once it lists the row.
+        Dim fatto = False
+        Using timer As New Timer With {.Interval = 100}
+            AddHandler timer.Tick, Sub()
+                                       If fatto Then Return
+                                       Dim ripristina = Predefinita("frmRipristina")
+                                       Dim voci = Controllo(Of CheckedListBox)(ripristina, "lstElementi")
+                                       If Not voci.Items.Contains(s.Voce(nome)) Then Return
+                                       fatto = True
+                                       voci.SetItemChecked(voci.Items.IndexOf(s.Voce(nome)), True)
+                                       Gestore(ripristina, "cmdRipristina_Click")
+                                   End Sub
+            timer.Start()
+            Clic(frm, "cmdRipristina")
+            Dim limite = Now.AddSeconds(20)
+            Do Until fatto OrElse Now > limite
+                Application.DoEvents()
+            Loop
+        End Using
         Assert.True(CBool(Riga(s, nome)(s.ColonnaAttivo)))
         Assert.Contains(nome, Mostrati(frm, s))
     End Sub
@@ -117,6 +131,100 @@ Public Class ElenchiTests
         End Using
         Assert.Contains("-;" & nome & ";kg;", IO.File.ReadAllText(file))
         IO.File.Delete(file)
+    End Sub
+
+    ''' <summary>A sheet as frmImportaMateriali reads it, a row for each {code, description, category, kind of row, unit[, cost]}
+    ''' in columns 2, 3, 6, 7, 8 and 17.</summary>
+    Private Function FoglioMateriali(ParamArray righe()() As String) As String
+        Dim libro As New NPOI.HSSF.UserModel.HSSFWorkbook
+        Dim foglio = libro.CreateSheet("Materiali"), colonne = {1, 2, 5, 6, 7}
+        For i = 0 To righe.Length - 1
+            Dim r = foglio.CreateRow(i + 1)
+            r.CreateCell(0).SetCellValue("MAG")
+            For j = 0 To 4
+                r.CreateCell(colonne(j)).SetCellValue(righe(i)(j))
+            Next
+            If righe(i).Length > 5 Then r.CreateCell(16).SetCellValue(CDbl(righe(i)(5)))
+        Next
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".xls")
+        Using f = IO.File.Create(file)
+            libro.Write(f)
+        End Using
+        Return file
+    End Function
+
+    ''' <summary>frmMateriali's button opens frmImportaMateriali, which reads the sheet (the path typed, not browsed).</summary>
+    Private Function Importa(bottone As String, file As String) As Form
+        Clic(Apri("frmMateriali"), bottone)
+        Dim finestra = Predefinita("frmImportaMateriali")
+        Imposta(finestra, "txtPercorso", file)
+        Gestore(finestra, "cmdCarica_Click")
+        Return finestra
+    End Function
+
+    Private Function MaterialeConCategoria(nome As String) As DataRow
+        Return TabellaDb("select m.*, c.Descrizione as categoria from materiale m join categorie_materiale c on c.Id = m.FK_Categoria where m.descrizione = @p0", nome).Rows.Cast(Of DataRow).Single()
+    End Function
+
+    <Fact>
+    Public Sub ImportaINuoviMaterialiDelFoglioConLaLoroCategoria()
+        Dim nuovo = NomeNuovo("Importato"), categoria = NomeNuovo("Categoria")
+        Dim file = FoglioMateriali({"I-1", nuovo, categoria, "Qty", "pz"}, {"I-2", NomeNuovo("Non scelto"), categoria, "Qty", "kg"}, {"I-3", NomeNuovo("Costo"), categoria, "Cost", "kg"})
+        Using messaggi As New RispostaMessaggi()
+            Dim finestra = Importa("cmdImporta", file)
+            Dim trovati = Controllo(Of CheckedListBox)(finestra, "lstMateriali")
+            Assert.Equal(2, trovati.Items.Count)
+            trovati.SetItemChecked(trovati.Items.IndexOf(nuovo), True)
+            Imposta(finestra, "chkColtivazione", True)
+            Gestore(finestra, "cmdImporta_Click")
+            Assert.Empty(messaggi.Testi)
+        End Using
+        Dim riga = MaterialeConCategoria(nuovo)
+        Assert.Equal({"pz", "I-1", categoria, "True"}, {riga("unita"), riga("codice_magazzino"), riga("categoria"), riga("coltivazione").ToString()})
+        Assert.Contains(nuovo, Mostrati(Predefinita("frmMateriali"), Scheda("frmMateriali")))
+        IO.File.Delete(file)
+    End Sub
+
+    <Fact>
+    Public Sub AggiornaCodiceCostoECategoriaDallaRigaCost()
+        Dim nome = NomeNuovo("Aggiornato"), categoria = NomeNuovo("Categoria")
+        InserisciRiga(Scheda("frmMateriali"), nome, True)
+        Dim file = FoglioMateriali({"A-2", nome, categoria, "Cost", "kg", "3,75"}, {"A-1", nome, categoria, "Qty", "kg", "9"})
+        Using messaggi As New RispostaMessaggi()
+            Importa("cmdAggiornaCod", file)
+            Assert.Empty(messaggi.Testi)
+        End Using
+        Dim riga = MaterialeConCategoria(nome)
+        Assert.Equal({"A-2", "3,75", categoria}, {riga("codice_magazzino"), CDbl(riga("costo")).ToString(), riga("categoria")})
+        IO.File.Delete(file)
+    End Sub
+
+    <Fact>
+    Public Sub MezziLeAttivitaDellaMacchinaSonoSalvateEMostrateDiNuovo()
+        Dim nome = NomeNuovo("Pala"), attivita = {NomeNuovo("Carico"), NomeNuovo("Trasporto")}
+        For Each a In attivita
+            utility.EseguiSql("insert into AttivitaMacchine (Descrizione, Attiva) values (@p0, 1)", New SqlClient.SqlParameter("@p0", a))
+        Next
+        Dim legate = Function() TabellaDb("select a.Descrizione from MacchineAttivita ma join AttivitaMacchine a on a.Id = ma.FK_Attivita join macchine m on m.id = ma.FK_Macchina where m.descrizione = @p0", nome).Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0)))
+        Dim frm = Apri("frmMacchine")
+        Dim elenco = Controllo(Of CheckedListBox)(frm, "chklstAttivita")
+        Using messaggi As New RispostaMessaggi()
+            Clic(frm, "cmdNuovo")
+            Imposta(frm, "txtNome", nome)
+            Imposta(frm, "cmbTipo", "Pala")
+            Imposta(frm, "chkSpecificaAttivita", True)
+            elenco.SetItemChecked(elenco.Items.IndexOf(attivita(0)), True)
+            Clic(frm, "cmdInserisci")
+            Assert.Equal({attivita(0)}, legate())
+            Scegli(frm, Scheda("frmMacchine"), nome)
+            Assert.Equal({attivita(0)}, elenco.CheckedItems.Cast(Of String))
+            Assert.True(Controllo(Of CheckBox)(frm, "chkSpecificaAttivita").Checked)
+            elenco.SetItemChecked(elenco.Items.IndexOf(attivita(0)), False)
+            elenco.SetItemChecked(elenco.Items.IndexOf(attivita(1)), True)
+            Clic(frm, "cmdModifica")
+            Assert.Equal({"Modificare i dati della macchina corrente?"}, messaggi.Testi)
+        End Using
+        Assert.Equal({attivita(1)}, legate())
     End Sub
 
 End Class
