@@ -24,7 +24,7 @@ Public Class CalendarioPersonaleTest
     Private Shared Sub Pulisci()
         For Each sql As String In {"delete from giorni_lavorativi", "delete from obbiettivi_KPI", "delete from sondaggi", "delete from presenza where matricola like 'T91%'",
                                    "delete from indennita_assegnate where matricola_operaio like 'T91%'", "delete from indennita where descrizione = 'Indennità prova'",
-                                   "delete from cdc_operai where id = 9111", "delete from rapportino where id = 9111", "delete from lavoro where id = 9111",
+                                   "delete from cdc_operai where id in (9111, 9112)", "delete from rapportino where id = 9111", "delete from lavoro where id = 9111",
                                    "delete from stato_presenza where id_stato in (9111, 9112)", "delete from cantiere where id = 9111",
                                    "delete from operaio where matricola in ('T911', 'T912')", "delete from turno where id = 9111"}
             Esegui(sql)
@@ -155,21 +155,22 @@ Public Class CalendarioPersonaleTest
     End Sub
 
     <Fact>
-    Public Sub Anomalie_OreSenzaPresenzaEPresenteSenzaRapportino()
+    Public Sub Anomalie_OreSenzaPresenzaOConStatoCheNonLePermette()
         Esegui("insert into lavoro (id, descrizione, attivo) values (9111, 'Lavoro prova', @p0)", True)
         Esegui("insert into rapportino (id, data, settimana, turno, capoturno, cantiere, lavoro, coefficiente, ore_tot) values (9111, @p0, 1, 9111, 'T911', 9111, 9111, 80, 8)", Oggi)
-        Esegui("insert into cdc_operai (id, data, settimana, matricola, rapportino, ore) values (9111, @p0, 1, 'T911', 9111, 8)", Oggi)
-        Esegui("insert into presenza (id, data, settimana, matricola, stato, turno) values (9111, @p0, 1, 'T912', 9111, 9111)", Oggi)
+        Esegui("insert into cdc_operai (id, data, settimana, matricola, rapportino, ore) values (9111, @p0, 1, 'T911', 9111, 8), (9112, @p0, 1, 'T912', 9111, 6)", Oggi)
+        Esegui("insert into presenza (id, data, settimana, matricola, stato, turno) values (9111, @p0, 1, 'T912', 9112, 9111)", Oggi)
         Dim frm As New frmAnomalie
         frm.Show()
         frm.dtpDataDal.Value = Oggi.AddDays(-1)
         frm.dtpDataAl.Value = Oggi
         frm.cmdVerifica.PerformClick()
-        Assert.Equal({"T911 Verdi Ugo: 8 ore nei rapportini ma nessuna presenza inserita", "T912 Gialli Ivo: stato ""Presente prova"" ma in nessun rapportino"},
+        Assert.Equal({"T911 Verdi Ugo: 8 ore nei rapportini ma nessuna presenza inserita", "T912 Gialli Ivo: stato ""Ferie prova"" ma 6 ore nei rapportini"},
                      Colonna(frm.grdAnomalie, 1))
-        ' With the attendance of both right, nothing is left.
+        ' Both present: nothing is left, though T912 is no longer in any shift report.
         Esegui("insert into presenza (id, data, settimana, matricola, stato, turno) values (9112, @p0, 1, 'T911', 9111, 9111)", Oggi)
-        Esegui("update presenza set stato = 9112 where id = 9111")
+        Esegui("update presenza set stato = 9111 where id = 9111")
+        Esegui("delete from cdc_operai where id = 9112")
         frm.cmdVerifica.PerformClick()
         Assert.Empty(Colonna(frm.grdAnomalie, 1))
     End Sub

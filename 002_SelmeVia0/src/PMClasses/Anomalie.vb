@@ -2,9 +2,10 @@ Namespace Global.PMClasses
 
     ''' <summary>
     ''' Checks of the data entered: the attendance of each day (presenza) against the workers'
-    ''' hours in the shift reports (cdc_operai of the rapportino of that day). A worker whose
-    ''' attendance state lets shift leaders put him in a report (stato_presenza.carica_operaio)
-    ''' should be in one, and a worker in a report should have such a state.
+    ''' hours in the shift reports (cdc_operai of the rapportino of that day). Shift leaders can
+    ''' put in a report only a worker whose attendance state allows it
+    ''' (stato_presenza.carica_operaio), so a worker in a report without such a state, or with
+    ''' no attendance that day, is an anomaly.
     ''' </summary>
     Public Class Anomalie
 
@@ -33,9 +34,7 @@ Namespace Global.PMClasses
                 Dim chiave As String = GiornoOperaio(riga)
                 presenze.Add(chiave)
                 Dim stato As String = TestoCampo(riga("descrizione"))
-                If VeroCampo(riga("carica_operaio")) Then
-                    If Not ore.ContainsKey(chiave) Then Aggiungi(anomalie, riga("data"), Nominativo(riga) & ": stato """ & stato & """ ma in nessun rapportino")
-                ElseIf ore.ContainsKey(chiave) Then
+                If Not VeroCampo(riga("carica_operaio")) AndAlso ore.ContainsKey(chiave) Then
                     Aggiungi(anomalie, riga("data"), Nominativo(riga) & ": stato """ & stato & """ ma " & ore(chiave) & " ore nei rapportini")
                 End If
             Next
