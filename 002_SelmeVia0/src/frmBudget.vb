@@ -421,7 +421,8 @@ Public Class frmBudget
     Private Sub grdBudget_CellContentDoubleClick( _
         ByVal sender As Object, _
         ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) _
-        Handles grdBudget.CellContentDoubleClick
+        Handles grdBudget.CellContentDoubleClick, grdBudget.CellDoubleClick
+        ' Also on CellDoubleClick: Mono raises no CellContentDoubleClick.
 
         If selezioneAbilitata = False Then
             Exit Sub

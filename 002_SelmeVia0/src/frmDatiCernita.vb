@@ -163,7 +163,8 @@ Public Class frmDatiCernita
         AggiornaGriglia()
     End Sub
 
-    Private Sub grdDatiEsistenti_CellContentDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles grdDatiEsistenti.CellContentDoubleClick
+    ' Also on CellDoubleClick: Mono raises no CellContentDoubleClick.
+    Private Sub grdDatiEsistenti_CellContentDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles grdDatiEsistenti.CellContentDoubleClick, grdDatiEsistenti.CellDoubleClick
         Dim riga As DataGridViewRow
         Dim idRecord As Integer
         Dim recCerca As cernita.recordCernita

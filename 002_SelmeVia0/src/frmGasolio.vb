@@ -109,10 +109,10 @@ Public Class frmGasolio
     End Sub
 
     ''' <summary>
-    ''' This runs only when the calendar drop-down closes, so the end-day bound follows start days
-    ''' picked there.
+    ''' The end-day bound follows the start day when the calendar drop-down closes and, since Mono
+    ''' raises no CloseUp, whenever the start day changes.
     ''' </summary>
-    Private Sub dtpDataDal_CloseUp(sender As Object, e As EventArgs) Handles dtpDataDal.CloseUp
+    Private Sub dtpDataDal_CloseUp(sender As Object, e As EventArgs) Handles dtpDataDal.CloseUp, dtpDataDal.ValueChanged
         dtpDataAl.MinDate = DateAdd(DateInterval.Day, 1, dtpDataDal.Value)
     End Sub
 

@@ -123,7 +123,8 @@ Public Class frmPresenze
         ModalitaIniziale()
     End Sub
 
-    Private Sub selData_CloseUp(sender As Object, e As System.EventArgs) Handles selData.CloseUp
+    ' Also on ValueChanged: Mono raises no CloseUp, and the grid must show the day chosen.
+    Private Sub selData_CloseUp(sender As Object, e As System.EventArgs) Handles selData.CloseUp, selData.ValueChanged
         VisualizzaDati()
         CaricaOperai()
     End Sub

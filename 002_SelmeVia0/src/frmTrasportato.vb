@@ -484,7 +484,8 @@ Public Class frmTrasportato
 
     End Sub
 
-    Private Sub grdTrasportato_CellContentDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grdTrasportato.CellContentDoubleClick
+    ' Also on CellDoubleClick: Mono raises no CellContentDoubleClick.
+    Private Sub grdTrasportato_CellContentDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grdTrasportato.CellContentDoubleClick, grdTrasportato.CellDoubleClick
 
         Dim dgRiga As DataGridViewRow
 

@@ -119,10 +119,16 @@ Public Class CalendarioPersonaleTest
     End Sub
 
     <Fact>
-    Public Sub Presenze_SenzaMatricolaRifiutata_PoiInserita()
+    Public Sub Presenze_GiornoScelto_SenzaMatricolaRifiutata_PoiInserita()
+        Dim ieri As Date = Oggi.AddDays(-1)
+        Esegui("insert into presenza (id, data, settimana, matricola, stato, turno) values (9113, @p0, 1, 'T911', 9111, 9111)", ieri)
         Dim frm As New frmPresenze
         frm.Show()
+        ' The day chosen shows its attendance, and its workers are no longer offered.
+        frm.selData.Value = ieri
+        Assert.Contains("Verdi Ugo", Colonna(frm.grdPresenze, 4))
         frm.cmdNuovo.PerformClick()
+        Assert.DoesNotContain("T911", frm.cmbMatricola.Items.Cast(Of String))
         frm.cmbStato.SelectedItem = "Presente prova"
         Using messaggi As New RispostaMessaggi
             frm.cmdInserisci.PerformClick()
@@ -132,7 +138,7 @@ Public Class CalendarioPersonaleTest
         Assert.Equal("Gialli Ivo", frm.txtNominativo.Text)
         Assert.Equal("Turno prova", frm.cmbTurno.SelectedItem)
         frm.cmdInserisci.PerformClick()
-        Assert.Equal(9111, CInt(Valore("select stato from presenza where matricola = 'T912' and data = @p0", Oggi)))
+        Assert.Equal(9111, CInt(Valore("select stato from presenza where matricola = 'T912' and data = @p0", ieri)))
         Assert.Contains("Gialli Ivo", Colonna(frm.grdPresenze, 4))
     End Sub
 

@@ -82,6 +82,11 @@ Partial Public Class DatiInseritiTest
         frm.cmdInserisci.PerformClick()
         Assert.Equal(2.5, CDbl(Valore("select perdita from cernita where data = @p0 and produzione = 120.5", Oggi)))
         Assert.Equal({"120,5"}, Colonna(frm.grdDatiEsistenti, 2))
+        ' A double-click on the row loads it for editing (Mono raises it as CellDoubleClick only).
+        Seleziona(frm.grdDatiEsistenti, 2, 120.5)
+        frm.grdDatiEsistenti.GetType().GetMethod("OnCellDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm.grdDatiEsistenti, {New DataGridViewCellEventArgs(2, 0)})
+        Assert.Equal("2,5", frm.txtPerdita.Text)
+        Assert.True(frm.cmdModifica.Enabled)
     End Sub
 
     <Fact>
@@ -89,8 +94,8 @@ Partial Public Class DatiInseritiTest
         Dim frm As New frmGasolio
         frm.Show()
         frm.cmdNuovo.PerformClick()
+        ' The end day's lower bound follows the start day as it changes.
         frm.dtpDataDal.Value = Oggi.AddDays(-7)
-        Chiama(frm, "dtpDataDal_CloseUp")
         frm.dtpDataAl.Value = Oggi
         frm.txtLitri.Text = "mille"
         Using messaggi As New RispostaMessaggi
