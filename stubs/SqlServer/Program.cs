@@ -182,8 +182,10 @@ sealed class Connection
             var port = Environment.GetEnvironmentVariable("PM_PGPORT") ?? "55432";
             pg = new NpgsqlConnection($"Host=127.0.0.1;Port={port};Username=postgres;Database={database}");
             pg.Open();
+            // Again when the database was dropped and made anew while the stand-in ran (no citext).
             lock (prepared)
-                if (prepared.Add(database)) { new NpgsqlCommand(Tsql.Setup, pg).ExecuteNonQuery(); pg.ReloadTypes(); }
+                if (prepared.Add(database) || new NpgsqlCommand("SELECT to_regtype('citext') IS NULL", pg).ExecuteScalar() is true)
+                { new NpgsqlCommand(Tsql.Setup, pg).ExecuteNonQuery(); pg.ReloadTypes(); }
         }
         catch (Exception e)
         {
