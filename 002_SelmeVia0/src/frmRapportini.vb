@@ -876,10 +876,10 @@ Public Class frmRapportini
 
     ''' <summary>
     ''' Also used as the general refresh, called with Nothing arguments. It reads only
-    ''' selData.Value. CloseUp fires only when the calendar drop-down closes, so code that sets
-    ''' Value must call this itself.
+    ''' selData.Value. CloseUp fires when the calendar drop-down closes; Mono's picker never
+    ''' raises it, so a change of the date (ValueChanged) reloads the day too.
     ''' </summary>
-    Private Sub selData_CloseUp(sender As Object, e As EventArgs) Handles selData.CloseUp
+    Private Sub selData_CloseUp(sender As Object, e As EventArgs) Handles selData.CloseUp, selData.ValueChanged
         Dim rowApp As DataRow
         Dim tab As New DataTable
         Dim format As New DataGridViewCellStyle

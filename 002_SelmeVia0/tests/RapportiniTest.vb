@@ -208,13 +208,12 @@ Public Class RapportiniTest
 
     ' --- the steps of the user, and reading the screens ---
 
-    ''' <summary>frmRapportini listing the test day, the calendar set at 15:00 and closed.</summary>
+    ''' <summary>frmRapportini listing the test day, the calendar set at 15:00.</summary>
     Private Shared Function ApriGiorno() As frmRapportini
         Dim frm = Predefinito(Of frmRapportini)()
         Using messaggi As New RispostaMessaggi()
             frm.Show()
             Ctl(Of DateTimePicker)(frm, "selData").Value = Giorno.AddHours(15)
-            Chiama(frm, "selData_CloseUp")
             Assert.Empty(messaggi.Testi)
         End Using
         Return frm
