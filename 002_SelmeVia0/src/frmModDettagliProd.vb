@@ -449,9 +449,10 @@ Public Class frmModDettagliProd
                 AddHandler nuovoControllo.ControlloEliminato, AddressOf ControlloEliminato
                 tabLayoutPanel.Controls.Add(nuovoControllo)
             Case "materiali"
-                ' Show returns at once and adds nothing here. Material panels are placed by
-                ' AggiungiMateriali.
+                ' Show returns at once and adds nothing here. Material panels are placed and
+                ' counted by AggiungiMateriali.
                 frmSceltaMateriale.Show()
+                Exit Sub
             Case "macchine"
                 Dim nuovoControllo As New PMControls.utilizzoMacchina(rapportino.id, pagina, rapportino.data)
                 AddHandler nuovoControllo.ControlloEliminato, AddressOf ControlloEliminato
@@ -464,6 +465,8 @@ Public Class frmModDettagliProd
                     Dim nuovoControllo As New PMControls.lavoroOperai(recordOperaio.matricola, recordOperaio.cognome, recordOperaio.nome, rapportino.data, rapportino.id, recordOperaio.oreRimanenti, False)
                     AddHandler nuovoControllo.ControlloEliminato, AddressOf EliminaControllo
                     tabLayoutPanel.Controls.Add(nuovoControllo)
+                Else
+                    Exit Sub
                 End If
         End Select
         numControlli += 1

@@ -121,13 +121,18 @@ Public Class RapportiniTest
     <Fact>
     Public Sub Materiali_SceltiAggiuntiModificatiEliminati()
         Dim editor = ApriSezione("cmdModMateriali")
-        Chiama(editor, "cmdAggiungi_Click")
-        Dim scelta = Predefinito(Of frmSceltaMateriale)()
-        Ctl(Of CheckBox)(scelta, "chkColtivazione").Checked = True
-        Chiama(scelta, "chkColtivazione_Click")
-        Dim lista = Ctl(Of CheckedListBox)(scelta, "lstMateriali")
-        lista.SetItemChecked(lista.Items.IndexOf("Materiale prova"), True)
-        Chiama(scelta, "cmdConferma_Click")
+        ' Chosen four times, one at a time: the four panels fill the first page.
+        For i As Integer = 1 To 4
+            Chiama(editor, "cmdAggiungi_Click")
+            Dim scelta = Predefinito(Of frmSceltaMateriale)()
+            Ctl(Of CheckBox)(scelta, "chkColtivazione").Checked = True
+            Chiama(scelta, "chkColtivazione_Click")
+            Dim lista = Ctl(Of CheckedListBox)(scelta, "lstMateriali")
+            lista.SetItemChecked(lista.Items.IndexOf("Materiale prova"), True)
+            Chiama(scelta, "cmdConferma_Click")
+        Next
+        Assert.Equal(1, Ctl(Of TabControl)(editor, "tabControlli").TabCount)
+        Pannelli(editor).Skip(1).ToList().ForEach(AddressOf Elimina)
         Compila(Pannelli(editor).Single(), {"3"})
         Salva(editor)
         Assert.Equal(3.0, CDbl(Valore("select quantita from utilizzo_materiale where rapportino = 9001 and materiale = 9001")))
