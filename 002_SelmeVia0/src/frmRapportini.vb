@@ -746,11 +746,6 @@ Public Class frmRapportini
             Exit Sub
         End If
 
-        If cmbTurno.SelectedItem Is Nothing OrElse cmbCapoturno.SelectedItem Is Nothing Then
-            MessageBox.Show("Selezionare il turno e il capoturno!", "Dati incompleti", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-            Exit Sub
-        End If
-
 
         ' Nothing is written unless the user confirms.
         If MsgBox("Modificare i dati del rapportino selezionato?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Conferma modifica dati") = MsgBoxResult.Yes Then

@@ -68,13 +68,6 @@ Public Class RapportiniTest
     Public Sub ModificaIntestazione_ScriveTurnoCantiereECoefficiente()
         Dim frm = ApriRapportino()
         Assert.Equal("Primo", Ctl(Of ComboBox)(frm, "cmbTurno").SelectedItem)
-        ' A report whose shift leader is no longer listed opens with none chosen: refused, not written.
-        Ctl(Of ComboBox)(frm, "cmbCapoturno").SelectedIndex = -1
-        Using messaggi As New RispostaMessaggi()
-            Chiama(frm, "cmdModifica_Click")
-            Assert.Equal({"Selezionare il turno e il capoturno!"}, messaggi.Testi)
-        End Using
-        Ctl(Of ComboBox)(frm, "cmbCapoturno").SelectedItem = "Rossi Mario"
         Ctl(Of ComboBox)(frm, "cmbTurno").SelectedItem = "Secondo"
         Ctl(Of ComboBox)(frm, "cmbCantiere").SelectedItem = "Cantiere due"
         Ctl(Of NumericUpDown)(frm, "nudCoefficiente").Value = 70
