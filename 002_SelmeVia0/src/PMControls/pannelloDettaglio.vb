@@ -108,7 +108,7 @@ Namespace Global.PMControls
                 If elenco Is Nothing Then Return -2
                 Dim colonne = elenco.Select(Function(p) p.ParameterName.Substring(1)).ToList
                 If id = 0 Then
-                    Dim nuovoId As Integer = CInt(If(utility.LeggiValore("select max(id) from " & tabella), 0)) + 1
+                    Dim nuovoId As Integer = PMClasses.ProssimoId(tabella)
                     elenco.Add(New SqlParameter("@id", nuovoId))
                     elenco.Add(New SqlParameter("@rapportino", idRapportino))
                     utility.EseguiSql("insert into " & tabella & " (id, rapportino, " & String.Join(", ", colonne) &
