@@ -40,7 +40,7 @@ namespace EVNODOR.Controls.Helpers
                     // Counts the advancing reports over the whole period. Each report that did
                     // advance work gets an equal share of the metres. For example, 12 m over a
                     // period with 4 such reports gives 3 m per report.
-                    int NumRapportiniAvanzamento = produzioneRepository.CountRapportiniAvanzamentoByDataAndIdCantiere(datacontext, start, end, avanzamentoGalleria.FK_Cantiere.Value);
+                    int NumRapportiniAvanzamento = produzioneRepository.CountRapportiniAvanzamentoByDataAndIdCantiere(datacontext, start, end.AddDays(1).AddMinutes(-1), avanzamentoGalleria.FK_Cantiere.Value);
                     if (NumRapportiniAvanzamento == 0)
                     {
                         // Il cantiere sta avanzando, ma non è presente alcun rapportino del cantiere.
@@ -240,9 +240,9 @@ namespace EVNODOR.Controls.Helpers
                 wSheet.Cells[indexer, 18] = dettaglio.SterileRampe;
                 wSheet.Cells[indexer, 19] = dettaglio.AltroSterile;
                 range = wSheet.Cells[indexer, 20];
-                // T = L to P plus S: doc, white and grey talc, and three waste columns, plus other
+                // T = L to Q plus S: doc, white and grey talc, and three waste columns, plus other
                 // waste. Rampe waste in R is left out of the sum.
-                range.Formula = "=SUM(L" + indexer + ":P" + indexer + ") + S" + indexer;
+                range.Formula = "=SUM(L" + indexer + ":Q" + indexer + ") + S" + indexer;
                 wSheet.Cells[indexer, 21] = dettaglio.AvanzamentoCantieri;
                 // This total is accumulated but never written to the sheet.
                 totaleSterileGrigio += dettaglio.SterileGrigio;
