@@ -58,14 +58,14 @@ Public Class ReportTest
     Private Shared Sub Pulisci()
         For Each sql As String In {"delete from utilizzo_esplosivo where id between 9301 and 9306", "delete from utilizzo_materiale where id between 9301 and 9306",
                                    "delete from cdc_operai where id between 9301 and 9306", "delete from estrazione where id between 9301 and 9306",
-                                   "delete from ripiena where id between 9301 and 9306", "delete from rapportino where id between 9301 and 9306",
+                                   "delete from ripiena where id between 9301 and 9306", "delete from rapportino where id between 9301 and 9306", "delete from avanzamento_galleria where FK_Cantiere = 9301",
                                    "delete from presenza where id between 9301 and 9306", "delete from anomalie_presenze_operai where FK_Operaio like 'T93%'",
                                    "delete from anomalie_presenze where Descrizione = 'Ritardo R'", "delete from indennita_assegnate where matricola_operaio like 'T93%'",
                                    "delete from indennita where descrizione = 'Trasferta R'", "delete from trasportato where giorno between '20200301' and '20200303'",
                                    "delete from consumi_gasolio where id = 9301", "delete from obbiettivi_KPI where anno = 2020", "delete from giorni_lavorativi where data = '20200302'",
                                    "delete from materiale where id = 9301", "delete from esplosivo where id = 9301", "delete from macchine where id between 9301 and 9302",
                                    "delete from cantiere where id between 9301 and 9303", "delete from livelli where id = 9301", "delete from subledger where id between 9301 and 9302",
-                                   "delete from lavoro where id between 9301 and 9303", "delete from cdc where id = 9301", "delete from stato_presenza where id_stato between 9301 and 9302",
+                                   "delete from lavoro where id between 9301 and 9304", "delete from cdc where id = 9301", "delete from stato_presenza where id_stato between 9301 and 9302",
                                    "delete from operaio where matricola like 'T93%'", "delete from turno where id = 9301",
                                    "update impostazioni_gasolio set perc_produzione = 0, max_ripiena1 = 0, perc_ripiena1 = 0, min_ripiena2 = 0, perc_ripiena2 = 0, " &
                                    "max_scavo1 = 0, perc_scavo1 = 0, min_scavo2 = 0, perc_scavo2 = 0 where id = 1"}
@@ -170,6 +170,29 @@ Public Class ReportTest
         Assert.Equal(1, libro.NumberOfSheets)
         ' From 3 March: the Nord cultivation of the 2nd left out, the Est. Sud ramp in.
         Assert.Equal(New Object() {0.0, 0.0, 60.0}, {"D8", "D15", "F23"}.Select(Function(c) Cella(libro.GetSheet("Riepilogo produzione"), c)))
+    End Sub
+
+    <Fact>
+    Public Sub NuovoReport_DettaglioProduzione_TotaleEAvanzamento()
+        ' An exploration report at 10:00 on the last day of a 12 m advance period, its only advancing report: 1 DOC and 2 waste buckets of 10 t.
+        Esegui("insert into lavoro (id, descrizione, cdc, esplorazione, attivo) values (9304, 'Esplorazione R', 9301, @p0, @p0)", True)
+        Esegui("insert into rapportino (id, data, settimana, turno, capoturno, cantiere, lavoro, coefficiente, ore_tot, effettuato_avanzamento, dettaglio_turno) values " &
+               "(9305, @p0, 10, 9301, 'T930', 9301, 9304, 80, 8, @p1, 'Mattino')", G2.AddHours(10), True)
+        Esegui("insert into estrazione (id, rapportino, pala, ore, bianco, grigio, doc, sterile, sterile_talcoso, tonnellateBenna) values (9305, 9305, 9301, 2, 0, 0, 1, 2, 0, 10)")
+        Esegui("insert into avanzamento_galleria (Dal, Al, FK_Cantiere, Metri) values (@p0, @p1, 9301, 12)", G1, G2)
+        Dim frm As New frmNuovoReport
+        frm.Show()
+        frm.dataInizio.Value = G1
+        frm.dataFine.Value = G2
+        frm.chkDettaglioProduzione.Checked = True
+        Using messaggi As New RispostaMessaggi With {.FileDaSalvare = salvato}
+            frm.cmdCrea.PerformClick()
+            Attendi(Function() frm.cmdCrea.Enabled)
+        End Using
+        Dim foglio = Me.Libro().GetSheet("Dettaglio Produzione")
+        Dim riga = Enumerable.Range(1, foglio.LastRowNum).Select(Function(r) foglio.GetRow(r)).Single(Function(r) r.GetCell(9).ToString() = "Esplorazione R")
+        ' T sums the talc and the exploration waste in Q; U and Y take the whole 12 m.
+        Assert.Equal(New Double() {20.0, 30.0, 12.0, 12.0}, {16, 19, 20, 24}.Select(Function(c) riga.GetCell(c).NumericCellValue))
     End Sub
 
     <Fact>
