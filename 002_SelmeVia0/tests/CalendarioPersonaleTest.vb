@@ -1,4 +1,4 @@
-' Inserimento Dati and Rettifiche dati (issue 15): working days, KPI targets, drillings,
+' Inserimento Dati and Rettifiche dati: working days, KPI targets, drillings,
 ' attendance, allowances given, anomalies. Workers T911 (shift leader) and T912, site 9111, shift
 ' 9111, states 9111 (in the reports) and 9112 (absent), allowance kind "Indennità prova".
 Imports SelmeVia._0

@@ -1,4 +1,4 @@
-' The jobs of issue 14 whose forms show the wait window frmElaborazione: Inserimento Dati >
+' The data-entry jobs whose forms show the wait window frmElaborazione: Inserimento Dati >
 ' Trasportato, Rettifiche dati > Trasportato and > Consumi materiali.
 Imports NPOI.HSSF.UserModel
 Imports SelmeVia._0

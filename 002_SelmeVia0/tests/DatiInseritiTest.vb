@@ -1,4 +1,4 @@
-' Inserimento Dati (issue 14): cernita, consumi gasolio and their settings, monthly materials,
+' Inserimento Dati: cernita, consumi gasolio and their settings, monthly materials,
 ' budget; and the rules of the transported talc: production of the shift reports, stock
 ' recalculation, numbers typed with a comma. The rows typed here carry ids from 9101 and are
 ' removed at the end of each test.

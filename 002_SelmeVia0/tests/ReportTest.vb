@@ -1,4 +1,4 @@
-' Report (issues 16, 17): Nuovo report, Indici rapporto tecnico, Dati KPI specifici, Dati gasolio
+' Report: Nuovo report, Indici rapporto tecnico, Dati KPI specifici, Dati gasolio
 ' parziali, Utilizzo esplosivo, Indennità; each job through its form, its file read back with NPOI;
 ' then the rules of the figures. The rows typed here carry ids 9301-9306 and matricole T930-T933,
 ' on 2 and 3 March 2020, and are removed at the end of each test.
