@@ -108,7 +108,7 @@ Public Class frmAttivitaMacchine
     ''' <summary>
     ''' The description stays locked until Nuovo or a double click enables it.
     ''' </summary>
-    Private Sub frmAnagraficaMacchine_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmAttivitaMacchine_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         AggiornaGriglia()
         ModalitaIniziale()
         SvuotaCampi()

@@ -333,7 +333,7 @@ Public Class frmAvanzamentoGalleria
     ''' Runs on grid clicks only, not on every selection change, so rebinding the grid does not load
     ''' a record by itself.
     ''' </summary>
-    Private Sub grdAvanzamento_SelectionChanged(sender As System.Object, e As System.EventArgs) Handles grdAvanzamento.Click
+    Private Sub grdAvanzamento_Click(sender As System.Object, e As System.EventArgs) Handles grdAvanzamento.Click
         Dim currentRow As DataGridViewRow
         Dim currentID As Integer
         Dim currentAnno As avanzamentoGalleria.recordAvanzamento

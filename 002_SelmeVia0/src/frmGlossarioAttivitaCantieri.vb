@@ -99,7 +99,7 @@ Public Class frmGlossarioAttivitaCantieri
     ''' <summary>
     ''' txtNome stays disabled until Nuovo or a double-click on a row.
     ''' </summary>
-    Private Sub frmAnagraficaMacchine_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmGlossarioAttivitaCantieri_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         AggiornaGriglia()
         ModalitaIniziale()
         SvuotaCampi()

@@ -35,7 +35,7 @@ Public Class frmMain
         frmDatiCernita.Show()
     End Sub
 
-    Private Sub ToolStripMenuItem6_Click(sender As Object, e As EventArgs) Handles mnuMaterialiMensili.Click
+    Private Sub mnuMaterialiMensili_Click(sender As Object, e As EventArgs) Handles mnuMaterialiMensili.Click
         frmConsumiMensili.MdiParent = Me
         frmConsumiMensili.Show()
     End Sub
@@ -58,7 +58,7 @@ Public Class frmMain
         frmConsumiMateriali.Show()
     End Sub
 
-    Private Sub ToolStripMenuItem8_Click(sender As Object, e As EventArgs) Handles mnuTrasportato.Click
+    Private Sub mnuTrasportato_Click(sender As Object, e As EventArgs) Handles mnuTrasportato.Click
         frmTrasportato.MdiParent = Me
         frmTrasportato.Show()
     End Sub
@@ -131,7 +131,7 @@ Public Class frmMain
         frmLivelli.Show()
     End Sub
 
-    Private Sub ToolStripMenuItem5_Click(sender As Object, e As EventArgs) Handles mnuPersonale.Click
+    Private Sub mnuPersonale_Click(sender As Object, e As EventArgs) Handles mnuPersonale.Click
         frmOperai.MdiParent = Me
         frmOperai.Show()
     End Sub
@@ -254,7 +254,7 @@ Public Class frmMain
         frmReportGasolioParziali.Show()
     End Sub
 
-    Private Sub ToolStripMenuItem4_Click(sender As Object, e As EventArgs) Handles mnuIndennita.Click
+    Private Sub mnuIndennita_Click(sender As Object, e As EventArgs) Handles mnuIndennita.Click
         frmIndennita.MdiParent = Me
         frmIndennita.Show()
     End Sub
