@@ -294,6 +294,16 @@ Public Module AiutiElenchi
         Return Schede.Single(Function(s) s.Form = form)
     End Function
 
+    ''' <summary>Lets the form's events run (a background worker's reports, a dialog's timer) until the condition holds.</summary>
+    Public Sub Attendi(condizione As Func(Of Boolean))
+        Dim limite As Date = Now.AddMinutes(3)
+        Do Until condizione() OrElse Now > limite
+            Application.DoEvents()
+            Threading.Thread.Sleep(50)
+        Loop
+        Assert.True(condizione(), "the job did not end")
+    End Sub
+
     ''' <summary>Closes every form a test left open.</summary>
     Public Sub ChiudiForm()
         For Each frm As Form In Application.OpenForms.Cast(Of Form).ToList()

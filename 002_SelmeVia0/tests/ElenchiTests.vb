@@ -87,10 +87,7 @@ Public Class ElenchiTests
                                    End Sub
             timer.Start()
             Clic(frm, "cmdRipristina")
-            Dim limite = Now.AddSeconds(20)
-            Do Until fatto OrElse Now > limite
-                Application.DoEvents()
-            Loop
+            Attendi(Function() fatto)
         End Using
         Assert.True(CBool(Riga(s, nome)(s.ColonnaAttivo)))
         Assert.Contains(nome, Mostrati(frm, s))

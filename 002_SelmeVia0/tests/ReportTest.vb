@@ -74,16 +74,6 @@ Public Class ReportTest
         IO.File.Delete(IO.Path.Combine(IO.Path.GetTempPath(), "report_prova.xls"))
     End Sub
 
-    ''' <summary>Lets the form's events run (the background worker reports on this thread) until the condition holds.</summary>
-    Private Shared Sub Attendi(condizione As Func(Of Boolean))
-        Dim limite As Date = Now.AddMinutes(3)
-        Do Until condizione() OrElse Now > limite
-            Application.DoEvents()
-            Threading.Thread.Sleep(50)
-        Loop
-        Assert.True(condizione(), "the job did not end")
-    End Sub
-
     ''' <summary>The sheets of the workbook saved, read with NPOI.</summary>
     Private Function Libro() As IWorkbook
         Using file = IO.File.OpenRead(salvato)
