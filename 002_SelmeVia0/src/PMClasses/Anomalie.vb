@@ -33,9 +33,8 @@ Namespace Global.PMClasses
                                                              "where p.data >= @dal and p.data < @al", parametri()).Rows
                 Dim chiave As String = GiornoOperaio(riga)
                 presenze.Add(chiave)
-                Dim stato As String = TestoCampo(riga("descrizione"))
                 If Not VeroCampo(riga("carica_operaio")) AndAlso ore.ContainsKey(chiave) Then
-                    Aggiungi(anomalie, riga("data"), Nominativo(riga) & ": stato """ & stato & """ ma " & ore(chiave) & " ore nei rapportini")
+                    Aggiungi(anomalie, riga("data"), Nominativo(riga) & ": stato """ & TestoCampo(riga("descrizione")) & """ ma " & ore(chiave) & " ore nei rapportini")
                 End If
             Next
             For Each chiave As String In ore.Keys
