@@ -48,6 +48,7 @@ Public Class frmAttivitaMacchine
 
     Private Sub SvuotaCampi()
         Me.txtDescrizione.Text = String.Empty
+        Me.chkAvanzamento.Checked = False
     End Sub
 
     Private Sub AbilitaInserimento()
