@@ -269,6 +269,7 @@ Public Class frmAvanzamentoGalleria
         Next
 
         'Carica la lista dei cantieri
+        cantiereCorrente = Nothing
         CaricaCantieri(livelloCorrente.id)
 
         'Aggiorna i record visualizzati
@@ -279,6 +280,7 @@ Public Class frmAvanzamentoGalleria
         Dim tmp As cantieri.cantiere
 
         'Carica il cantiere corrente
+        cantiereCorrente = Nothing
         For Each tmp In datiCantieri.getCantieriAttivi.Values
             ' Sites are matched by description as well; the first match wins.
             If tmp.descrizione = cmbCantiere.SelectedItem Then
@@ -296,8 +298,11 @@ Public Class frmAvanzamentoGalleria
         If Not cantiereCorrente.HasValue Then
             MsgBox("Selezionare il cantiere!", vbExclamation, "Dati incompleti")
             Return False
-        ElseIf String.IsNullOrWhiteSpace(txtAvanzamento.Text) Or txtAvanzamento.Text = "0" Then
+        ElseIf String.IsNullOrWhiteSpace(txtAvanzamento.Text) OrElse txtAvanzamento.Text = "0" OrElse Not IsNumeric(txtAvanzamento.Text) Then
             MsgBox("Inserire i metri di avanzamento!", vbExclamation, "Dati incompleti")
+            Return False
+        ElseIf Not IsNumeric(txtAnno.Text) Then
+            MsgBox("Inserire un anno valido!", vbExclamation, "Dati incompleti")
             Return False
         Else
             Return True
