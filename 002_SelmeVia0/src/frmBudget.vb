@@ -80,7 +80,7 @@ Public Class frmBudget
                     ' The year's records are reloaded into datiVisualizzati first, so
                     ' VisualizzaDati searches the year just entered.
                     AggiornaVista()
-                    If cmbMese.SelectedIndex > 0 Then
+                    If cmbMese.SelectedIndex >= 0 Then
                         VisualizzaDati()
                     End If
                 Else
@@ -98,8 +98,9 @@ Public Class frmBudget
     Private Sub VisualizzaDati()
 
         ' Searches only the records loaded by the last AggiornaVista. The loop does not stop at a
-        ' match, so the last match wins. If nothing matches, the fields, buttons and
-        ' recordCorrente keep their previous values.
+        ' match, so the last match wins. If nothing matches, the fields keep their previous
+        ' values, while recordCorrente is reset and Modifica and Elimina are disabled.
+        Dim trovato As Boolean = False
         For Each rec In datiVisualizzati
             Dim riga As PMClasses.Budget.recordBudget = rec
             ' Months are stored 1-based, so "Marzo" at index 2 matches mese 3.
@@ -109,6 +110,7 @@ Public Class frmBudget
                 ' Modifica and Elimina act on this record, so it must be set before those buttons
                 ' are enabled.
                 recordCorrente = riga
+                trovato = True
 
                 txtProdTalco.Text = recordCorrente.prodTalco
                 txtProdTV.Text = recordCorrente.prodTousVenent
@@ -121,6 +123,12 @@ Public Class frmBudget
             End If
 
         Next rec
+
+        If Not trovato Then
+            recordCorrente = Nothing
+            cmdModifica.Enabled = False
+            cmdElimina.Enabled = False
+        End If
 
     End Sub
 
@@ -362,6 +370,10 @@ Public Class frmBudget
         If (MsgBox("Procedere con la modifica dei dati?", _
         MsgBoxStyle.Question + MsgBoxStyle.YesNo, _
         "Conferma modifica dati") = vbNo) Then
+            Exit Sub
+        End If
+
+        If VerificaDati() = False Then
             Exit Sub
         End If
 
