@@ -327,11 +327,9 @@ Public Class frmCantieri
 
         For Each dr In Me.grdCantieri.SelectedRows
             id = Int(dr.Cells("id").Value)
-            ' cantiereCorrente is overwritten on every pass, so after the loop it holds the last
-            ' selected site.
-            cantiereCorrente = datiCantieri.getCantieriAttivi(id)
-            elenco.Add(id, cantiereCorrente)
-            MyText = MyText & vbNewLine & cantiereCorrente.descrizione
+            ' Each selected site is read into elenco, so cantiereCorrente is left as it was.
+            elenco.Add(id, datiCantieri.getCantieriAttivi(id))
+            MyText = MyText & vbNewLine & elenco(id).descrizione
         Next
 
         If MessageBox.Show(MyText, "Elimina", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
@@ -387,12 +385,12 @@ Public Class frmCantieri
             End Select
             ' "n.a." and an empty description both mean no value, so the combo is left unselected.
             If cantiereCorrente.descSubledger.Length > 0 And cantiereCorrente.descSubledger <> "n.a." Then
-                cmbSubLedger.SelectedItem = cantiereCorrente.descSubledger
+                cmbSubLedger.SelectedIndex = cmbSubLedger.Items.IndexOf(cantiereCorrente.descSubledger)
             Else
                 cmbSubLedger.SelectedIndex = -1
             End If
             If cantiereCorrente.descLivello.Length > 0 And cantiereCorrente.descLivello <> "n.a." Then
-                cmbLivello.SelectedItem = cantiereCorrente.descLivello
+                cmbLivello.SelectedIndex = cmbLivello.Items.IndexOf(cantiereCorrente.descLivello)
             Else
                 cmbLivello.SelectedIndex = -1
             End If
