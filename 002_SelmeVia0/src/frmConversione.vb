@@ -55,6 +55,33 @@ Public Class frmConversione
     End Function
 
     ''' <summary>
+    ''' Progress bar helpers callable from the worker thread. Each call runs on the UI thread.
+    ''' </summary>
+    Private Sub ImpostaPassoTabella(ByVal passo As Integer)
+        If progressTabella.InvokeRequired Then
+            progressTabella.Invoke(New Action(Of Integer)(AddressOf ImpostaPassoTabella), passo)
+        Else
+            progressTabella.Step = passo
+        End If
+    End Sub
+
+    Private Sub AvanzaProgressoTabella()
+        If progressTabella.InvokeRequired Then
+            progressTabella.Invoke(New MethodInvoker(AddressOf AvanzaProgressoTabella))
+        Else
+            progressTabella.PerformStep()
+        End If
+    End Sub
+
+    Private Sub CompletaProgressoTabella()
+        If progressTabella.InvokeRequired Then
+            progressTabella.Invoke(New MethodInvoker(AddressOf CompletaProgressoTabella))
+        Else
+            progressTabella.Increment(100 - progressTabella.Value)
+        End If
+    End Sub
+
+    ''' <summary>
     ''' Empties every destination table before conversion, because the conversion only appends and
     ''' keeps ids. The setup table is not emptied here. Each delete is a separate statement, and the
     ''' first one that fails throws and stops the rest.
@@ -210,6 +237,7 @@ Public Class frmConversione
         databaseAccess.ApriConnessione(anno)
         Dim rdr As OleDbDataReader = databaseAccess.LeggiDati(strSqlConverti)
         rdr.Read()
+        rdr.Close()
         strSqlConverti = "select * from BloccoInserimento"
         rdr = databaseAccess.LeggiDati(strSqlConverti)
         While rdr.Read()
@@ -403,6 +431,7 @@ Public Class frmConversione
         databaseAccess.ApriConnessione(anno)
         Dim rdr As OleDbDataReader = databaseAccess.LeggiDati(strSqlConverti)
         rdr.Read()
+        rdr.Close()
         strSqlConverti = "select * from budget"
         rdr = databaseAccess.LeggiDati(strSqlConverti)
         While rdr.Read()
@@ -448,6 +477,7 @@ Public Class frmConversione
         databaseAccess.ApriConnessione(anno)
         Dim rdrAccess As OleDbDataReader = databaseAccess.LeggiDati(strSqlConverti)
         rdrAccess.Read()
+        rdrAccess.Close()
         strSqlConverti = "select * from cantiere"
         rdrAccess = databaseAccess.LeggiDati(strSqlConverti)
         While rdrAccess.Read()
@@ -506,6 +536,7 @@ Public Class frmConversione
         databaseAccess.ApriConnessione(anno)
         Dim rdrAccess As OleDbDataReader = databaseAccess.LeggiDati(strSqlConverti)
         rdrAccess.Read()
+        rdrAccess.Close()
         strSqlConverti = "select * from cdc_operai"
         rdrAccess = databaseAccess.LeggiDati(strSqlConverti)
         While rdrAccess.Read()
@@ -552,6 +583,7 @@ Public Class frmConversione
         databaseAccess.ApriConnessione(anno)
         Dim rdrAccess As OleDbDataReader = databaseAccess.LeggiDati(strSqlConverti)
         rdrAccess.Read()
+        rdrAccess.Close()
         strSqlConverti = "select * from esplosivo"
         rdrAccess = databaseAccess.LeggiDati(strSqlConverti)
         While rdrAccess.Read()
@@ -595,6 +627,7 @@ Public Class frmConversione
         databaseAccess.ApriConnessione(anno)
         Dim rdrAccess As OleDbDataReader = databaseAccess.LeggiDati(strSqlConverti)
         rdrAccess.Read()
+        rdrAccess.Close()
         strSqlConverti = "select * from estrazione"
         rdrAccess = databaseAccess.LeggiDati(strSqlConverti)
         While rdrAccess.Read()
@@ -625,6 +658,7 @@ Public Class frmConversione
         databaseAccess.ApriConnessione(anno)
         Dim rdr As OleDbDataReader = databaseAccess.LeggiDati(strSqlConverti)
         rdr.Read()
+        rdr.Close()
         strSqlConverti = "select * from giorni_lavorativi"
         rdr = databaseAccess.LeggiDati(strSqlConverti)
         While rdr.Read()
@@ -669,6 +703,7 @@ Public Class frmConversione
         databaseAccess.ApriConnessione(anno)
         Dim rdrAccess As OleDbDataReader = databaseAccess.LeggiDati(strSqlConverti)
         rdrAccess.Read()
+        rdrAccess.Close()
         strSqlConverti = "select * from lavoro"
         rdrAccess = databaseAccess.LeggiDati(strSqlConverti)
         While rdrAccess.Read()
@@ -740,6 +775,7 @@ Public Class frmConversione
         databaseAccess.ApriConnessione(anno)
         Dim rdrAccess As OleDbDataReader = databaseAccess.LeggiDati(strSqlConverti)
         rdrAccess.Read()
+        rdrAccess.Close()
         strSqlConverti = "select * from macchine"
         rdrAccess = databaseAccess.LeggiDati(strSqlConverti)
         While rdrAccess.Read()
@@ -753,9 +789,9 @@ Public Class frmConversione
                     strSql &= ", 0"
                 End If
                 If VerificaSelezione(rdrAccess, "attiva") Then
-                    strSql &= ", 0"
-                Else
                     strSql &= ", 1"
+                Else
+                    strSql &= ", 0"
                 End If
                 strSql &= ", " & utility.ConvertiAPunto(rdrAccess("mq"))
                 strSql &= ", " & utility.ConvertiAPunto(rdrAccess("portata"))
@@ -795,6 +831,7 @@ Public Class frmConversione
         databaseAccess.ApriConnessione(anno)
         Dim rdrAccess As OleDbDataReader = databaseAccess.LeggiDati(strSqlConverti)
         rdrAccess.Read()
+        rdrAccess.Close()
         strSqlConverti = "select * from materiale"
         rdrAccess = databaseAccess.LeggiDati(strSqlConverti)
         While rdrAccess.Read()
@@ -854,6 +891,7 @@ Public Class frmConversione
         databaseAccess.ApriConnessione(anno)
         Dim rdrAccess As OleDbDataReader = databaseAccess.LeggiDati(strSqlConverti)
         rdrAccess.Read()
+        rdrAccess.Close()
         strSqlConverti = "select * from operaio"
         rdrAccess = databaseAccess.LeggiDati(strSqlConverti)
         While rdrAccess.Read()
@@ -917,6 +955,7 @@ Public Class frmConversione
         databaseAccess.ApriConnessione(anno)
         Dim rdrAccess As OleDbDataReader = databaseAccess.LeggiDati(strSqlConverti)
         rdrAccess.Read()
+        rdrAccess.Close()
         strSqlConverti = "select * from presenza"
         rdrAccess = databaseAccess.LeggiDati(strSqlConverti)
         While rdrAccess.Read()
@@ -968,6 +1007,7 @@ Public Class frmConversione
         databaseAccess.ApriConnessione(anno)
         Dim rdrAccess As OleDbDataReader = databaseAccess.LeggiDati(strSqlConverti)
         rdrAccess.Read()
+        rdrAccess.Close()
         strSqlConverti = "select * from rapportino"
         rdrAccess = databaseAccess.LeggiDati(strSqlConverti)
         While rdrAccess.Read()
@@ -1064,7 +1104,8 @@ Public Class frmConversione
         ' example, 30 rows give 3, so the bar reaches 90 after the loop and the final Increment
         ' adds the missing 10. Above 200 rows the step rounds to 0, and the bar only jumps at the
         ' end.
-        progressTabella.Step = 100 / rdrAccess(0)
+        If rdrAccess(0) > 0 Then ImpostaPassoTabella(100 / rdrAccess(0))
+        rdrAccess.Close()
 
         strSqlConverti = "select * from ripiena"
         rdrAccess = databaseAccess.LeggiDati(strSqlConverti)
@@ -1076,11 +1117,11 @@ Public Class frmConversione
             strSql &= ", " & utility.ConvertiAPunto(rdrAccess("ore"))
             strSql &= ", " & rdrAccess("viaggi") & ")"
             utility.EseguiSql(strSql)
-            progressTabella.PerformStep()
+            AvanzaProgressoTabella()
             idRipiena += 1
         End While
         ' Tops the bar up to exactly 100, whatever the rounding of Step left over.
-        progressTabella.Increment(100 - progressTabella.Value)
+        CompletaProgressoTabella()
         utility.ChiudiConnessione()
         rdrAccess.Close()
         databaseAccess.ChiudiConnessione()
@@ -1112,7 +1153,8 @@ Public Class frmConversione
         databaseAccess.ApriConnessione(anno)
         Dim rdrAccess As OleDbDataReader = databaseAccess.LeggiDati(strSqlConverti)
         rdrAccess.Read()
-        progressTabella.Step = 100 / rdrAccess(0)
+        If rdrAccess(0) > 0 Then ImpostaPassoTabella(100 / rdrAccess(0))
+        rdrAccess.Close()
         strSqlConverti = "select * from stato_presenza"
         rdrAccess = databaseAccess.LeggiDati(strSqlConverti)
         While rdrAccess.Read()
@@ -1145,9 +1187,9 @@ Public Class frmConversione
                 utility.EseguiSql(strSql)
             End If
             ' Steps for every row read, including rows skipped as duplicates.
-            progressTabella.PerformStep()
+            AvanzaProgressoTabella()
         End While
-        progressTabella.Increment(100 - progressTabella.Value)
+        CompletaProgressoTabella()
         utility.ChiudiConnessione()
         rdrAccess.Close()
         databaseAccess.ChiudiConnessione()
@@ -1178,7 +1220,8 @@ Public Class frmConversione
         databaseAccess.ApriConnessione(anno)
         Dim rdrAccess As OleDbDataReader = databaseAccess.LeggiDati(strSqlConverti)
         rdrAccess.Read()
-        progressTabella.Step = 100 / rdrAccess(0)
+        If rdrAccess(0) > 0 Then ImpostaPassoTabella(100 / rdrAccess(0))
+        rdrAccess.Close()
         strSqlConverti = "select * from turno"
         rdrAccess = databaseAccess.LeggiDati(strSqlConverti)
         While rdrAccess.Read()
@@ -1205,9 +1248,9 @@ Public Class frmConversione
                 utility.EseguiSql(strSql)
             End If
             ' Steps for every row read, including rows skipped as duplicates.
-            progressTabella.PerformStep()
+            AvanzaProgressoTabella()
         End While
-        progressTabella.Increment(100 - progressTabella.Value)
+        CompletaProgressoTabella()
         utility.ChiudiConnessione()
         rdrAccess.Close()
         databaseAccess.ChiudiConnessione()
