@@ -33,6 +33,7 @@ Public Class frmElaborazione
             Case tipologiaElaborazione.reportKPI
                 Me.Label1.Text = "Attendere, creazione report KPI in corso..."
                 Me.opzioniCreazioneKPI = opzioni
+                Me.Height = 156
         End Select
 
         'avvio dell'elaborazione per la creazione del report
