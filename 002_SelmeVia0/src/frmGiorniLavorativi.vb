@@ -109,6 +109,8 @@ Public Class frmGiorniLavorativi
         Catch ex As Exception
             MsgBox("Errore aggiornamento calendario. " & ex.Message, MsgBoxStyle.Critical, "Errore")
             utility.LogErrore("frmGiorniLavorativi", "Errore aggiornamento calendario. " & ex.Message)
+        Finally
+            fontintestazionemese.Dispose()
         End Try
     End Sub
 
@@ -159,8 +161,6 @@ Public Class frmGiorniLavorativi
     Private Sub SalvaStato(sender As giornoCalendario)
         If TypeOf (sender) Is giornoCalendario Then
             Dim giorno As giornoCalendario = sender
-
-            datiGiorniLavorativi.Modifica(giorno.giorno, giorno.Lavorativo)
 
             Try
                 datiGiorniLavorativi.Modifica(giorno.giorno, giorno.Lavorativo)
