@@ -35,8 +35,8 @@ Public Class frmImportaMateriali
     End Sub
 
     Private Function verificaColonne() As Boolean
-        ' True as soon as any one of the four boxes is numeric.
-        If IsNumeric(Me.txtColDescrizione.Text) = True Or IsNumeric(Me.txtColSelezione.Text) = True Or IsNumeric(Me.txtColUnita.Text) = True Or IsNumeric(Me.txtColCodice.Text) = True Then
+        ' True only when all four boxes are numeric.
+        If IsNumeric(Me.txtColDescrizione.Text) = True And IsNumeric(Me.txtColSelezione.Text) = True And IsNumeric(Me.txtColUnita.Text) = True And IsNumeric(Me.txtColCodice.Text) = True Then
             Return True
         Else
             Return False
@@ -91,13 +91,13 @@ Public Class frmImportaMateriali
                         cellaExcel = foglioExcel.Cells(rigaExcel, colDescrizione)
                         If utility.EliminaSpazi(cellaExcel.Text) = materialeTrovato.descrizione Then
                             'materiale individuato: aggiorno codice, costo e categoria
-                            Dim categoria As categorie_materiale = MaterialiRepository.GetCatByNome(db, foglioExcel.Cells(rigaExcel, 6).Value.ToString)
+                            Dim categoria As categorie_materiale = MaterialiRepository.GetCatByNome(db, Convert.ToString(foglioExcel.Cells(rigaExcel, 6).Value))
                             cellaExcel = foglioExcel.Cells(rigaExcel, colCodice)
                             materialeTrovato.codiceMagazzino = utility.EliminaSpazi(cellaExcel.Text)
                             cellaExcel = foglioExcel.Cells(rigaExcel, 17)
                             ' Active materials read their cost from column 17.
                             materialeTrovato.costo = utility.EliminaSpazi(cellaExcel.Text)
-                            materialeTrovato.FK_Categoria = categoria.Id
+                            If categoria IsNot Nothing Then materialeTrovato.FK_Categoria = categoria.Id
                             datiMateriali.modificaMateriale(materialeTrovato, True)
 
 
@@ -109,18 +109,19 @@ Public Class frmImportaMateriali
                         cellaExcel = foglioExcel.Cells(rigaExcel, colDescrizione)
                         If utility.EliminaSpazi(cellaExcel.Text) = materialeTrovato.descrizione Then
                             'materiale individuato: aggiorno codice, costo e categoria
-                            Dim categoria As categorie_materiale = MaterialiRepository.GetCatByNome(db, foglioExcel.Cells(rigaExcel, 6).Value.ToString)
+                            Dim categoria As categorie_materiale = MaterialiRepository.GetCatByNome(db, Convert.ToString(foglioExcel.Cells(rigaExcel, 6).Value))
                             cellaExcel = foglioExcel.Cells(rigaExcel, colCodice)
                             materialeTrovato.codiceMagazzino = utility.EliminaSpazi(cellaExcel.Text)
                             ' Inactive materials read their cost from column 11, not column 17.
                             cellaExcel = foglioExcel.Cells(rigaExcel, 11)
                             materialeTrovato.costo = utility.EliminaSpazi(cellaExcel.Text)
-                            materialeTrovato.FK_Categoria = categoria.Id
+                            If categoria IsNot Nothing Then materialeTrovato.FK_Categoria = categoria.Id
                             datiMateriali.modificaMateriale(materialeTrovato, True)
                         End If
                     Next
                 End If
                 rigaExcel = rigaExcel + 1
+                cellaExcel = foglioExcel.Cells(rigaExcel, 1)
             End While
             tabExcel.Close()
             appExcel.Quit()
@@ -130,7 +131,10 @@ Public Class frmImportaMateriali
         Catch ex As Exception
             utility.LogErrore("frmImportaMateriali", "Errore aggiornamento codice e costo materiali. " & ex.Message)
             MsgBox("Errore aggiornamento codici materiali. " & ex.Message)
-            ' Only Excel is quit here. The open workbook is not closed first.
+            ' The open workbook is closed before Excel is quit.
+            If tabExcel IsNot Nothing Then
+                tabExcel.Close(False)
+            End If
             appExcel.Quit()
         End Try
 
@@ -181,10 +185,10 @@ Public Class frmImportaMateriali
                 ' Only rows whose selection column reads exactly "Qty" once spaces are removed are
                 ' treated as materials. Every other row is skipped.
                 If utility.EliminaSpazi(cellaExcel.Text) = "Qty" Then
-                    ' Column 6 always holds the category name, whatever the column boxes say. An
-                    ' empty cell there has no Value, so ToString throws and the Catch ends the
-                    ' whole scan.
-                    Dim categoria As categorie_materiale = MaterialiRepository.GetCatByNome(db, foglioExcel.Cells(rigaExcel, 6).Value.ToString)
+                    ' Column 6 always holds the category name, whatever the column boxes say. A
+                    ' row with an empty cell there is skipped.
+                    Dim categoria As categorie_materiale = MaterialiRepository.GetCatByNome(db, Convert.ToString(foglioExcel.Cells(rigaExcel, 6).Value))
+                    If categoria IsNot Nothing Then
                     'ho individuato un materiale (può essere già presente, da aggiornare oppure nuovo da inserire)
                     'salvo i dati del materiale 
                     cellaExcel = foglioExcel.Cells(rigaExcel, colDescrizione)
@@ -227,9 +231,11 @@ Public Class frmImportaMateriali
 
                     End If
 
+                    End If
 
                 End If
                 rigaExcel = rigaExcel + 1
+                cellaExcel = foglioExcel.Cells(rigaExcel, 1)
             End While
             'adesso che ho finito di elaborare il file informo l'utente sull'avvenuta elaborazione e gli consento l'importazione:
             If riga_inseriti > 0 Then
@@ -256,6 +262,9 @@ Public Class frmImportaMateriali
         Catch ex As Exception
             utility.LogErrore("frmImportaMateriali", "Errore individuazione nuovi materiali. " & ex.Message)
             MsgBox("Errore caricamento materiali da excel. " & ex.Message)
+            If tabExcel IsNot Nothing Then
+                tabExcel.Close(False)
+            End If
             appExcel.Quit()
         End Try
     End Sub
@@ -265,7 +274,12 @@ Public Class frmImportaMateriali
         ' cleared.
         cmdCarica.Visible = False
         lblWait.Visible = True
-        verificaColonne()
+        If verificaColonne() = False Then
+            MsgBox("Inserire numeri di colonna validi.")
+            lblWait.Visible = False
+            cmdCarica.Visible = True
+            Exit Sub
+        End If
         If operazione = "carica" Then
             EseguiImportazione()
         Else
@@ -295,6 +309,7 @@ Public Class frmImportaMateriali
                         datiMateriali.InserisciMateriale(nuovoMateriale)
                     Catch ex As Exception
                         utility.LogErrore("frmImportaMateriali", "Errore aggiunta materiale. " & ex.Message)
+                        MsgBox("Errore aggiunta materiale " & nuovoMateriale.descrizione & ". " & ex.Message)
                     End Try
                 End If
             Next
