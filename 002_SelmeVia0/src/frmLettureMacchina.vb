@@ -18,8 +18,8 @@ Public Class frmLettureMacchina
     Public idMacchinaCorrente As Integer
     ''' <summary>
     ''' One context lives as long as the form, so entities read through it stay tracked and
-    ''' SaveChanges on it writes edits and deletes. A failed save leaves its changes pending here,
-    ''' and the next SaveChanges sends them again.
+    ''' SaveChanges on it writes edits and deletes. A failed insert or delete replaces it with a new
+    ''' context, so those changes are not sent again.
     ''' </summary>
     Private dataContext As OfficinaDataModel = LinqDataAccess.LinqDALGlobals.Instance.GetNewOfficinaDataContext()
 
@@ -54,6 +54,10 @@ Public Class frmLettureMacchina
     End Sub
     Private Sub DisattivaCampi()
         txtDescrizione.Enabled = False
+    End Sub
+    Private Sub RicreaContesto()
+        dataContext.Dispose()
+        dataContext = LinqDataAccess.LinqDALGlobals.Instance.GetNewOfficinaDataContext()
     End Sub
     Public Sub AggiornaGriglia()
         grdLetture.DataSource = datiLettureMacchine.GetAllDescrizioniLettureByIdMacchinaDT(dataContext, idMacchinaCorrente)
@@ -104,6 +108,7 @@ Public Class frmLettureMacchina
             DisattivaCampi()
             ModalitaIniziale()
         Catch ex As Exception
+            RicreaContesto()
             MsgBox("Errore inserimento descrizione lettura macchina. " & ex.Message, MsgBoxStyle.Critical, "Errore")
             utility.LogErrore("frmCantieri", "Errore inserimento descrizione lettura macchina. " & ex.Message)
         End Try
@@ -139,6 +144,10 @@ Public Class frmLettureMacchina
                 ModalitaIniziale()
             End If
         Catch ex As Exception
+            RicreaContesto()
+            SvuotaCampi()
+            DisattivaCampi()
+            ModalitaIniziale()
             MsgBox("Errore eliminazione descrizione lettura macchina. " & ex.Message, MsgBoxStyle.Critical, "Errore")
             utility.LogErrore("frmCantieri", "Errore eliminazione descrizione lettura macchina. " & ex.Message)
         End Try
