@@ -97,6 +97,7 @@ Public Class frmLivelli
     End Sub
 
     Private Sub cmdInserisci_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdInserisci.Click
+        If Not VerificaDati() Then Return
         Dim newLivello As New livello
         ' The new level gets its id from getMaxId and fixed defaults: empty cdc, active, position
         ' 0.
