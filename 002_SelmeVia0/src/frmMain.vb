@@ -209,6 +209,7 @@ Public Class frmMain
             mnuReportGasolio.Visible = True
             mnuReportEsplosivo.Visible = True
             mnuReportSep2.Visible = True
+            mnuReportIndennita.Visible = True
 
         Else
             mnuInserimento.Visible = False
