@@ -48,7 +48,7 @@ Public Class frmMateriali
             txtDescrizione.Focus()
             Return False
         End If
-        ' Duplicate checks run only on insert; on modify they are skipped.
+        ' On insert, active and deleted materials are checked; on modify, only other active materials.
         If modModifica = False Then 'in caso di inserimento
             'controllo che non esista già
             For Each mat In datiMateriali.getElencoMateriali
@@ -65,6 +65,15 @@ Public Class frmMateriali
             For Each mat In datiMateriali.getElencoMaterialiInattivi
                 If utility.EliminaSpazi(mat.descrizione) = utility.EliminaSpazi(txtDescrizione.Text) Then
                     MsgBox("Esiste già un materiale con la stessa descrizione tra i materiali eliminati! Per riabilitarlo all'inserimento selezionare Ripristina Materiali Eliminati", MsgBoxStyle.Exclamation, "Dati non corretti")
+                    txtDescrizione.Focus()
+                    txtDescrizione.SelectAll()
+                    Return False
+                End If
+            Next
+        Else
+            For Each mat In datiMateriali.getElencoMateriali
+                If mat.id <> materialeCorrente.id AndAlso utility.EliminaSpazi(mat.descrizione) = utility.EliminaSpazi(txtDescrizione.Text) Then
+                    MsgBox("Esiste già un materiale con la stessa descrizione!", MsgBoxStyle.Exclamation, "Dati non corretti")
                     txtDescrizione.Focus()
                     txtDescrizione.SelectAll()
                     Return False
@@ -302,6 +311,7 @@ Public Class frmMateriali
                 ModalitaIniziale()
             Catch ex As Exception
                 utility.LogErrore("frmMateriali", "Errore modifica materiale. " & ex.Message)
+                MsgBox("Errore nella modifica del materiale:" & ex.Message, MsgBoxStyle.Critical, "Gestione Materiali")
             End Try
         End If
     End Sub
@@ -341,6 +351,7 @@ Public Class frmMateriali
             Catch ex As Exception
 
                 utility.LogErrore("frmMateriali", "Errore inserimento materiale. " & ex.Message)
+                MsgBox("Errore nell'inserimento del materiale:" & ex.Message, MsgBoxStyle.Critical, "Gestione Materiali")
             End Try
         End If
     End Sub
