@@ -80,7 +80,12 @@ Public Class frmObbiettivi
         If IsNumeric(cmbAnno.SelectedItem) Then
             ' Existing years were loaded as Integer, so IsNumeric is false only for the "Nuovo..."
             ' entry and true for every year.
-            datiCorrenti = datiObbiettiviKPI.getDatiKPICaricati.Item(cmbAnno.SelectedIndex)
+            Dim meseSelezionato As New KPI.meseKPI
+            meseSelezionato.anno = CInt(cmbAnno.SelectedItem)
+            meseSelezionato.mese = cmbMese.SelectedIndex + 1
+            If datiObbiettiviKPI.getDatiKPICaricati.ContainsKey(meseSelezionato) Then
+                datiCorrenti = datiObbiettiviKPI.getDatiKPICaricati.Item(meseSelezionato)
+            End If
             'visualizzo i dati annuali
             VisualizzaDatiAnno()
             'Seleziono il mese corrente selezionato
@@ -120,12 +125,15 @@ Public Class frmObbiettivi
                             datiObbiettiviKPI.NuovoAnno(datiObbiettiviKPI.getAnniCaricati.Item(datiObbiettiviKPI.getAnniCaricati.Count - 1) + 1)
                             ' The combo is rebuilt from getAnniCaricati, so its list matches the
                             ' years held by datiObbiettiviKPI.
+                            RemoveHandler cmbAnno.SelectedIndexChanged, AddressOf cmbAnno_SelectedIndexChanged
                             cmbAnno.Items.Clear()
                             'reimposto gli anni sulla combo
                             For Each anno As Integer In datiObbiettiviKPI.getAnniCaricati
                                 cmbAnno.Items.Add(anno)
 
                             Next
+                            cmbAnno.Items.Add("Nuovo...")
+                            AddHandler cmbAnno.SelectedIndexChanged, AddressOf cmbAnno_SelectedIndexChanged
                         Catch ex As Exception
                             MsgBox("Errore aggiunta nuovo anno. " & ex.Message)
                             utility.LogErrore("frmObbiettivi", "Errore caricamento dati KPI. " & ex.Message)
@@ -188,7 +196,7 @@ Public Class frmObbiettivi
             txtBianco_Totale.Focus()
             Return False
         End If
-        If Int(txtBianco_Totale.Text) > 100 Then
+        If txtBianco_Totale.Text.Length > 0 AndAlso Int(txtBianco_Totale.Text) > 100 Then
             MsgBox("Il valore massimo è 100!", MsgBoxStyle.Exclamation, "Dati non validi!")
             txtBianco_Totale.SelectAll()
             txtBianco_Totale.Focus()
@@ -208,7 +216,7 @@ Public Class frmObbiettivi
             txtNord_Totale.Focus()
             Return False
         End If
-        If Int(txtNord_Totale.Text) > 100 Then
+        If txtNord_Totale.Text.Length > 0 AndAlso Int(txtNord_Totale.Text) > 100 Then
             MsgBox("Il valore massimo è 100!", MsgBoxStyle.Exclamation, "Dati non validi!")
             txtNord_Totale.SelectAll()
             txtNord_Totale.Focus()
@@ -236,6 +244,13 @@ Public Class frmObbiettivi
             Return False
         End If
 
+        If txtProduttivitaProdSC.Text.Length > 0 And Not IsNumeric(txtProduttivitaProdSC.Text) Then
+            MsgBox("I dati inseriti devono essere numerici!", MsgBoxStyle.Exclamation)
+            txtProduttivitaProdSC.SelectAll()
+            txtProduttivitaProdSC.Focus()
+            Return False
+        End If
+
         If txtRampe.Text.Length > 0 And Not IsNumeric(txtRampe.Text) Then
             MsgBox("I dati inseriti devono essere numerici!", MsgBoxStyle.Exclamation)
             txtRampe.SelectAll()
@@ -254,7 +269,7 @@ Public Class frmObbiettivi
             txtSottoTalco_Totale.Focus()
             Return False
         End If
-        If Int(txtSottoTalco_Totale.Text) > 100 Then
+        If txtSottoTalco_Totale.Text.Length > 0 AndAlso Int(txtSottoTalco_Totale.Text) > 100 Then
             MsgBox("Il valore massimo è 100!", MsgBoxStyle.Exclamation, "Dati non validi!")
             txtSottoTalco_Totale.SelectAll()
             txtSottoTalco_Totale.Focus()
@@ -266,7 +281,7 @@ Public Class frmObbiettivi
             txtSterile_TousVenent.Focus()
             Return False
         End If
-        If Int(txtSterile_TousVenent.Text) > 100 Then
+        If txtSterile_TousVenent.Text.Length > 0 AndAlso Int(txtSterile_TousVenent.Text) > 100 Then
             MsgBox("Il valore massimo è 100!", MsgBoxStyle.Exclamation, "Dati non validi!")
             txtSterile_TousVenent.SelectAll()
             txtSterile_TousVenent.Focus()
@@ -281,10 +296,23 @@ Public Class frmObbiettivi
 
         Return True
     End Function
+
+    Private Function valoreNumerico(ByVal testo As String) As Double
+        If testo.Length = 0 Then Return 0
+        Return CDbl(testo)
+    End Function
     Private Sub cmbSalvaModifica_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbSalvaModifica.Click
 
         ' Nothing is written unless every monthly field passes validation.
         If verificaDati() = False Then Exit Sub
+        For Each txt As System.Windows.Forms.TextBox In New System.Windows.Forms.TextBox() {txtProdSTTotAnnuale, txtProdTalcoSCAnnuale, txtProdTalcoSTAnnuale, txtProdRipienaAnnuale, txtProdRampeAnnuale}
+            If Not IsNumeric(txt.Text) Then
+                MsgBox("I dati inseriti devono essere numerici!", MsgBoxStyle.Exclamation)
+                txt.SelectAll()
+                txt.Focus()
+                Exit Sub
+            End If
+        Next
 
         'in ingresso ho l'anno sul quale si sta lavorando
         With datiAnnuali
@@ -309,18 +337,18 @@ Public Class frmObbiettivi
         ' This is the record fetched by the last month selection, so the values are saved to that
         ' year and month.
         With datiCorrenti
-            .bianco_totale = txtBianco_Totale.Text
-            .estrazione_talco = txtEstrazioneTalco.Text
-            .nord_totale = txtNord_Totale.Text
-            .produttivita_ut_talco_sottoTalco = txtProduttivitaProdST.Text
-            .produttivita_ut_talco_sottoCemento = txtProduttivitaProdSC.Text
-            .produttivita_ut_ripiena = txtProduttivitaRip.Text
-            .produttivita_ut_rampe = txtProduttivitaRampe.Text
-            .ripiena = txtRipiena.Text
-            .scavo = txtRampe.Text
-            .sotto_talco_totale = txtSottoTalco_Totale.Text
-            .sterile_tous_venent = txtSterile_TousVenent.Text
-            .tous_venent = txtTousVenent.Text
+            .bianco_totale = valoreNumerico(txtBianco_Totale.Text)
+            .estrazione_talco = valoreNumerico(txtEstrazioneTalco.Text)
+            .nord_totale = valoreNumerico(txtNord_Totale.Text)
+            .produttivita_ut_talco_sottoTalco = valoreNumerico(txtProduttivitaProdST.Text)
+            .produttivita_ut_talco_sottoCemento = valoreNumerico(txtProduttivitaProdSC.Text)
+            .produttivita_ut_ripiena = valoreNumerico(txtProduttivitaRip.Text)
+            .produttivita_ut_rampe = valoreNumerico(txtProduttivitaRampe.Text)
+            .ripiena = valoreNumerico(txtRipiena.Text)
+            .scavo = valoreNumerico(txtRampe.Text)
+            .sotto_talco_totale = valoreNumerico(txtSottoTalco_Totale.Text)
+            .sterile_tous_venent = valoreNumerico(txtSterile_TousVenent.Text)
+            .tous_venent = valoreNumerico(txtTousVenent.Text)
             Try
 
                 ' The monthly record is always updated and never added, so it must already exist
