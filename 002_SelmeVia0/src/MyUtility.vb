@@ -113,6 +113,17 @@ Namespace MyUtility
             Return sb.ToString()
         End Function
 
+        ''' <summary>The ISO week of the day: weeks start on Monday, and week 1 holds the year's first
+        ''' Thursday. A Monday to Wednesday is moved to its Thursday, which GetWeekOfYear numbers right.</summary>
+        Public Function SettimanaIso(ByVal giorno As Date) As Integer
+            Dim cal As Globalization.Calendar = Globalization.CultureInfo.InvariantCulture.Calendar
+            Dim dow As DayOfWeek = cal.GetDayOfWeek(giorno)
+            If dow >= DayOfWeek.Monday AndAlso dow <= DayOfWeek.Wednesday Then
+                giorno = giorno.AddDays(3)
+            End If
+            Return cal.GetWeekOfYear(giorno, Globalization.CalendarWeekRule.FirstFourDayWeek, DayOfWeek.Monday)
+        End Function
+
     End Class
 
 End Namespace

@@ -41,7 +41,7 @@ Public Class frmGiorniLavorativi
                     ' Week numbers count from Monday, and week 1 is the first week with at least
                     ' four days in the new year. The label goes in column 0 when a row starts, so
                     ' the first row uses the month's first day even if that is mid-week.
-                    txt.Text = DatePart(DateInterval.WeekOfYear, dataLav, FirstDayOfWeek.Monday, FirstWeekOfYear.FirstFourDays)
+                    txt.Text = utility.SettimanaIso(dataLav)
                     txt.TextAlign = ContentAlignment.MiddleCenter
                     txt.ForeColor = Color.DarkRed
                     txt.BackColor = Color.LightBlue

@@ -1391,7 +1391,7 @@ Public Class frmNuovoReport
             While DateTime.Compare(dataCorrente, dataFine) <= 0
 
                 'colonna A : settimana
-                wSheet.Cells(i, 1) = DatePart(DateInterval.WeekOfYear, dataCorrente, FirstDayOfWeek.Monday, FirstWeekOfYear.FirstFourDays)
+                wSheet.Cells(i, 1) = utility.SettimanaIso(dataCorrente)
 
                 ' The leading apostrophe makes Excel store the date as text, so the sheet shows it
                 ' exactly as formatted here instead of reinterpreting it.

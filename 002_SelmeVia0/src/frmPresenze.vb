@@ -291,7 +291,7 @@ Public Class frmPresenze
             recordCorrente.data = selData.Value
             ' Weeks start on Monday, and week 1 is the first with at least four days in the new
             ' year, so 4 January always falls in week 1.
-            recordCorrente.settimana = DatePart(DateInterval.WeekOfYear, selData.Value, FirstDayOfWeek.Monday, FirstWeekOfYear.FirstFourDays)
+            recordCorrente.settimana = utility.SettimanaIso(selData.Value)
             recordCorrente.descStato = statoP.descrizione
             recordCorrente.descTurno = turno.nome
             recordCorrente.idStato = statoP.id
@@ -325,7 +325,7 @@ Public Class frmPresenze
 
             record.id = datiPresenze.getMaxId
             record.data = selData.Value
-            record.settimana = DatePart(DateInterval.WeekOfYear, selData.Value, FirstDayOfWeek.Monday, FirstWeekOfYear.FirstFourDays)
+            record.settimana = utility.SettimanaIso(selData.Value)
             record.descStato = statoP.descrizione
             record.descTurno = turno.nome
             record.idStato = statoP.id
@@ -356,7 +356,11 @@ Public Class frmPresenze
             ' recordCorrente comes from the last double-click; the delete button is enabled only
             ' in ModModifica.
             datiPresenze.EliminaDati(recordCorrente)
+            recordCorrente = New PMClasses.presenzePersonale.recordPresenza
             VisualizzaDati()
+            SvuotaCampi()
+            DisabilitaInserimento()
+            ModalitaIniziale()
         Catch ex As Exception
             MsgBox("Errore eliminazione dati presenza", MsgBoxStyle.Critical, "Errore")
         End Try
