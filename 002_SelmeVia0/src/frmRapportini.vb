@@ -746,6 +746,16 @@ Public Class frmRapportini
             Exit Sub
         End If
 
+        If cmbTurno.SelectedItem Is Nothing Then
+            MessageBox.Show("Selezionare il turno!", "Dati incompleti", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Exit Sub
+        End If
+
+        If cmbCapoturno.SelectedItem Is Nothing Then
+            MessageBox.Show("Selezionare il capoturno!", "Dati incompleti", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Exit Sub
+        End If
+
 
         ' Nothing is written unless the user confirms.
         If MsgBox("Modificare i dati del rapportino selezionato?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Conferma modifica dati") = MsgBoxResult.Yes Then
@@ -789,8 +799,12 @@ Public Class frmRapportini
             Try
                 'Scrive il record
                 datiRapportini.Elimina(rapportinoCorrente)
-                ' After the reload, rapportinoCorrente still holds the deleted report, and the
-                ' edit fields and buttons keep their state.
+                ' The deleted report is released and the edit fields and buttons are reset.
+                rapportinoCorrente = Nothing
+                TabControl1.SelectedIndex = 0
+                SvuotaCampi()
+                DisattivaCampi()
+                modIniziale()
                 selData_CloseUp(Nothing, Nothing)
             Catch ex As Exception
                 MsgBox("Errore eliminazione dati! " & ex.Message, MsgBoxStyle.Critical, "Errore modifica rapportino")
