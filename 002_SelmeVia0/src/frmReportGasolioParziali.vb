@@ -176,7 +176,9 @@ Public Class frmReportGasolioParziali
 
             wBook.Save()
             wBook.Close(False)
+            wBook = Nothing
             excel.Quit()
+            excel = Nothing
 
             ' This must run after Save and Close, because it copies TempReport.xls as it is on
             ' disk.
@@ -184,6 +186,17 @@ Public Class frmReportGasolioParziali
             Exit Sub
 
         Catch ex As Exception
+            If wBook IsNot Nothing Then
+                Try
+                    wBook.Close(False)
+                Catch
+                End Try
+                wBook = Nothing
+            End If
+            If excel IsNot Nothing Then
+                excel.Quit()
+                excel = Nothing
+            End If
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Errore")
         End Try
     End Sub
@@ -263,6 +276,13 @@ Public Class frmReportGasolioParziali
             Dim index As Integer = Int(riga.Cells("id").Value)
 
             elencoDate.RemoveAt(index)
+            If elencoDate.Count = 0 Then
+                dtpGiorno.MinDate = DateTimePicker.MinimumDateTime
+                dtpGiorno.Enabled = True
+            ElseIf DateAdd(DateInterval.Day, 1, getMaxData()) < dtpGiorno.MaxDate Then
+                dtpGiorno.MinDate = DateAdd(DateInterval.Day, 1, getMaxData())
+                dtpGiorno.Enabled = True
+            End If
 
             AggiornaGriglia()
         Else
