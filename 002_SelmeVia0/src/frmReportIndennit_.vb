@@ -66,10 +66,15 @@ Public Class frmReportIndennità
             wBook.Close(False)
 
             excel.Quit()
+            excel = Nothing
 
             ReportCompletato()
 
         Catch ex As Exception
+            If excel IsNot Nothing Then
+                excel.Quit()
+                excel = Nothing
+            End If
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Errore")
         End Try
     End Sub
@@ -135,10 +140,15 @@ Public Class frmReportIndennità
 
             ' Excel is closed before the temporary file is copied in ReportCompletato.
             excel.Quit()
+            excel = Nothing
 
             ReportCompletato()
 
         Catch ex As Exception
+            If excel IsNot Nothing Then
+                excel.Quit()
+                excel = Nothing
+            End If
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Errore")
         End Try
     End Sub
