@@ -261,6 +261,7 @@ Public Class frmSondaggi
                 sondaggioCorrente = datiSondaggi.GetRecordById(idCorrente)
 
                 With sondaggioCorrente
+                    cmbCantiere.SelectedIndex = -1
                     For i As Integer = 0 To elencoCantieri.Count - 1
                         If elencoCantieri(i).id = .idCantiere Then
                             cmbCantiere.SelectedIndex = i
@@ -272,9 +273,10 @@ Public Class frmSondaggi
                     dtpInizioForo.Value = .dataInizioForo
                     dtpFineForo.Value = .dataFineForo
 
-                    ' nudMetri and nudTurni keep the default NumericUpDown range of 0 to 100, so a
-                    ' stored value outside it makes this assignment throw, and the Catch below
-                    ' reports it.
+                    ' nudTurni keeps the default NumericUpDown range of 0 to 100, so a stored value
+                    ' outside it makes this assignment throw, and the Catch below reports it.
+                    ' nudMetri's maximum is raised to fit the stored metres.
+                    nudMetri.Maximum = Math.Max(nudMetri.Maximum, CType(.metriTotali, Decimal))
                     nudMetri.Value = CType(.metriTotali, Decimal)
                     nudTurni.Value = CType(.turni, Decimal)
                 End With
