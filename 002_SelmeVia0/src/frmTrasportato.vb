@@ -158,6 +158,7 @@ Public Class frmTrasportato
             txtTraspES.Text = 0
             txtTraspEN.Text = 0
 
+            chkFisso.Checked = False
             ricalcolaStock()
 
             recordCorrente = Nothing
@@ -197,7 +198,7 @@ Public Class frmTrasportato
         Catch ex As Exception
             MsgBox("Errore recupero dati trasportato per ricalcolare lo stock!", MsgBoxStyle.Exclamation, "Errore caricamento dati")
             utility.LogErrore("frmTrasportato", "Errore recupero dati trasportato per ricalcolare lo stock!" + ex.Message)
-
+            Exit Sub
         End Try
 
         stockOldN = recordPrecedente.stockNord
@@ -215,17 +216,23 @@ Public Class frmTrasportato
 
         ' Proposed stock per area is the previous record's stock plus production minus transport.
         ' For example, previous 120, production 30 and transport 45 give 105.
-        stockNNew = stockOldN + prodN - traspN
-        stockSNew = stockOldS + prodS - traspS
-        stockESNew = stockOldES + prodES - traspES
-        stockENNew = stockOldEN + prodEN - traspEN
+        If chkFisso.Checked Then
+            stockNNew = utility.ConvertiAVirgola(txtStockN.Text)
+            stockSNew = utility.ConvertiAVirgola(txtStockS.Text)
+            stockESNew = utility.ConvertiAVirgola(txtStockES.Text)
+            stockENNew = utility.ConvertiAVirgola(txtStockEN.Text)
+        Else
+            stockNNew = stockOldN + prodN - traspN
+            stockSNew = stockOldS + prodS - traspS
+            stockESNew = stockOldES + prodES - traspES
+            stockENNew = stockOldEN + prodEN - traspEN
+        End If
 
         prodTotale = prodN + prodS + prodES + prodEN
         traspTotale = traspN + traspS + traspES + traspEN
         stockTotale = stockNNew + stockSNew + stockESNew + stockENNew
 
-        ' Every run overwrites all four stock boxes, including values typed by hand while chkFisso
-        ' is checked.
+        ' While chkFisso is checked the four stock boxes keep the values typed by hand.
         txtStockN.Text = stockNNew
         txtStockS.Text = stockSNew
         txtStockES.Text = stockESNew
