@@ -140,6 +140,8 @@ Public Class frmUtenti
 
     Private Sub cmdCambiaPassword_Click(sender As Object, e As EventArgs) Handles cmdCambiaPassword.Click
 
+        If Not VerificaDati() Then Return
+
         Try
             utenteCorrente.MD5password = utility.md5Hash(txtPassword.Text)
             datiUtenti.ResettaPassword(utenteCorrente)
@@ -169,6 +171,7 @@ Public Class frmUtenti
             utenteCorrente = datiUtenti.GetUtenteById(id)
             chkCapiturno.Checked = False
             With utenteCorrente
+                txtUtente.Text = .nominativo
                 For i As Integer = 0 To elencoCapiturno.Count - 1
                     If elencoCapiturno(i).matricola = .capoturno Then
                         chkCapiturno.Checked = True

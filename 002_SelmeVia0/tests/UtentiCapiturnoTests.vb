@@ -53,6 +53,14 @@ Public Class UtentiCapiturnoTests
         Dim frm = Apri("frmUtenti")
         ScegliUtente(frm, id)
         Imposta(frm, "txtPassword", "nuova")
+        ' A confirmation that differs is refused, and the old password stays.
+        Imposta(frm, "txtPassword2", "nuvoa")
+        Using messaggi As New RispostaMessaggi()
+            Clic(frm, "cmdCambiaPassword")
+            Assert.Equal({"Le password non coincidono!"}, messaggi.Testi)
+        End Using
+        Assert.Equal("x", ValoreDb("select password from permessi where id = @p0", Nothing, id))
+        Imposta(frm, "txtPassword2", "nuova")
         Clic(frm, "cmdCambiaPassword")
         Assert.Equal(utility.md5Hash("nuova"), ValoreDb("select password from permessi where id = @p0", Nothing, id))
     End Sub
