@@ -1,8 +1,9 @@
 // Part of the SQL Server stand-in (not part of the program): splits a T-SQL batch into statements and
 // rewrites each for PostgreSQL. Names are folded to lower case (the tables are created so), constraint
 // names keep theirs; result columns get back the spelling the statement used. Text columns are citext,
-// as SQL Server compares text case-insensitively. Setup runs once in each database: citext, the T-SQL
-// functions, + on text, and int -> boolean as an implicit cast (bit columns take 1/0).
+// as SQL Server compares text case-insensitively, with a CHECK on their declared length. Setup runs
+// once in each database: citext, the T-SQL functions, + on text, and int -> boolean as an implicit
+// cast (bit columns take 1/0).
 using System.Text;
 
 static class Tsql
@@ -329,8 +330,13 @@ static class Tsql
             "nchar" => "char",
             _ => name,
         };
+        string length = column && args && !max && to == "citext" ? t[i + 2].Text : null;
         t[i] = new T(K.Word, to);
         if (args && (max || to != name && to is not ("varchar" or "char"))) t.RemoveRange(i + 1, Close(t, i + 1) - i);
+        // SQL Server refuses a text longer than its column, which citext alone would keep.
+        if (length != null)
+            t.InsertRange(i + 1, new[] { new T(K.Word, "CHECK"), new T(K.LP, "("), new T(K.Word, "char_length"), new T(K.LP, "("),
+                new T(t[i - 1].Kind, t[i - 1].Text) { KeepCase = t[i - 1].KeepCase }, new T(K.RP, ")"), new T(K.Op, "<="), new T(K.Num, length), new T(K.RP, ")") });
     }
 
     static string Part(string part) => part.ToLowerInvariant() switch
