@@ -68,12 +68,15 @@ Public Class CalendarioPersonaleTest
         frm.txtEstrazioneTalco.Text = "15000,5"
         frm.txtBianco_Totale.Text = "40"
         frm.txtProdTalcoSTAnnuale.Text = "7,5"
+        ' A monthly field left empty, which the check allows, is saved as 0.
+        frm.txtRipiena.Text = ""
         Using messaggi As New RispostaMessaggi
             frm.cmbSalvaModifica.PerformClick()
             Assert.Equal({"Dati salvati correttamente!"}, messaggi.Testi)
         End Using
         Assert.Equal(15000.5, CDbl(Valore("select estrazione_talco from obbiettivi_KPI where anno = @p0 and mese = 3", Oggi.Year)))
         Assert.Equal(40.0, CDbl(Valore("select bianco_totale from obbiettivi_KPI where anno = @p0 and mese = 3", Oggi.Year)))
+        Assert.Equal(0.0, CDbl(Valore("select ripiena from obbiettivi_KPI where anno = @p0 and mese = 3", Oggi.Year)))
         Assert.Equal(7.5, CDbl(Valore("select produttivita_ut_talco_sottoTalco from obbiettivi_KPI where anno = @p0 and mese = -1", Oggi.Year)))
         Dim riaperta As New frmObbiettivi
         riaperta.Show()
@@ -99,9 +102,15 @@ Public Class CalendarioPersonaleTest
         Dim id As Integer = CInt(Valore("select id from sondaggi where nome = 'S1' and cantiere = 9111 and metri = 45 and turni = 3"))
         Assert.Equal({"S1"}, Colonna(frm.grdSondaggi, 3))
 
+        ' A drilling deeper than 100 m is loaded for editing too.
+        Esegui("update sondaggi set metri = 150 where id = @p0", id)
         Seleziona(frm.grdSondaggi, 3, "S1")
-        Chiama(frm, "grdSondaggi_DoubleClick")
+        Using messaggi As New RispostaMessaggi
+            Chiama(frm, "grdSondaggi_DoubleClick")
+            Assert.Empty(messaggi.Testi)
+        End Using
         Assert.Equal("Cantiere prova", frm.cmbCantiere.SelectedItem)
+        Assert.Equal(150D, frm.nudMetri.Value)
         frm.txtNome.Text = "S1 bis"
         Using messaggi As New RispostaMessaggi(DialogResult.Yes)
             frm.cmdModifica.PerformClick()
@@ -140,6 +149,13 @@ Public Class CalendarioPersonaleTest
         frm.cmdInserisci.PerformClick()
         Assert.Equal(9111, CInt(Valore("select stato from presenza where matricola = 'T912' and data = @p0", ieri)))
         Assert.Contains("Gialli Ivo", Colonna(frm.grdPresenze, 4))
+        ' Monday 29 December 2025 lies in week 1 of 2026, the week of Thursday 1 January.
+        frm.selData.Value = New Date(2025, 12, 29)
+        frm.cmdNuovo.PerformClick()
+        frm.cmbStato.SelectedItem = "Presente prova"
+        frm.cmbMatricola.SelectedItem = "T912"
+        frm.cmdInserisci.PerformClick()
+        Assert.Equal(1, CInt(Valore("select settimana from presenza where matricola = 'T912' and data = @p0", New Date(2025, 12, 29))))
     End Sub
 
     <Fact>

@@ -32,6 +32,11 @@ Partial Public Class DatiInseritiTest
         Assert.True(frm.cmdModifica.Enabled)
         Assert.Equal("90", frm.txtPTot.Text)
         Assert.Contains("139,5", Colonna(frm.grdTrasportato, 3))
+        ' Stock counted by hand (fixed) stays as typed when a transport box is left.
+        frm.chkFisso.Checked = True
+        frm.txtStockN.Text = "500"
+        Chiama(frm, "txtTraspN_LostFocus")
+        Assert.Equal("500", frm.txtStockN.Text)
     End Sub
 
     <Fact>

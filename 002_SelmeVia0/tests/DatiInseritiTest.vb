@@ -178,6 +178,13 @@ Partial Public Class DatiInseritiTest
         frm.cmbMese.SelectedIndex = 2
         Assert.Equal("1500,5", frm.txtProdTalco.Text)
         Assert.True(frm.cmdModifica.Enabled)
+        ' A quantity emptied before Modifica is refused like one typed wrong.
+        frm.txtProdTalco.Text = ""
+        Using messaggi As New RispostaMessaggi(DialogResult.Yes)
+            frm.cmdModifica.PerformClick()
+            Assert.Equal({"Procedere con la modifica dei dati?", "Verificare la produzione di talco prevista!"}, messaggi.Testi)
+        End Using
+        Assert.Equal(1500.5, CDbl(Valore("select prod_talco from budget where anno = 2031 and mese = 3")))
     End Sub
 
     ''' <summary>

@@ -117,6 +117,25 @@ Public Class ElenchiTests
     End Sub
 
     <Fact>
+    Public Sub CantieriUnEliminaAnnullatoLasciaInModificaIlCantiereAperto()
+        Dim s = Scheda("frmCantieri"), aperto = NomeNuovo("Aperto"), altro = NomeNuovo("Altro")
+        Dim id = InserisciRiga(s, aperto, True), idAltro = InserisciRiga(s, altro, True)
+        Dim frm = Apri("frmCantieri")
+        Dim griglia = Controllo(Of DataGridView)(frm, s.Griglia)
+        Using messaggi As New RispostaMessaggi(DialogResult.No, DialogResult.Yes)
+            Scegli(frm, s, aperto)
+            Imposta(frm, "txtNome", aperto & " bis")
+            griglia.ClearSelection()
+            griglia.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(s.ColonnaGriglia).Value) = altro).Selected = True
+            Clic(frm, "cmdElimina")
+            Clic(frm, "cmdModifica")
+            Assert.Equal(2, messaggi.Testi.Count)
+        End Using
+        Assert.Equal(aperto & " bis", ValoreDb("select nome from cantiere where id = @p0", Nothing, id))
+        Assert.Equal(altro, ValoreDb("select nome from cantiere where id = @p0", Nothing, idAltro))
+    End Sub
+
+    <Fact>
     Public Sub EsportaIMaterialiInUnFile()
         Dim s = Scheda("frmMateriali"), nome = NomeNuovo("Esportato")
         InserisciRiga(s, nome, True)
@@ -139,7 +158,7 @@ Public Class ElenchiTests
             Dim r = foglio.CreateRow(i + 1)
             r.CreateCell(0).SetCellValue("MAG")
             For j = 0 To 4
-                r.CreateCell(colonne(j)).SetCellValue(righe(i)(j))
+                If righe(i)(j) <> "" Then r.CreateCell(colonne(j)).SetCellValue(righe(i)(j))
             Next
             If righe(i).Length > 5 Then r.CreateCell(16).SetCellValue(CDbl(righe(i)(5)))
         Next
@@ -166,11 +185,13 @@ Public Class ElenchiTests
     <Fact>
     Public Sub ImportaINuoviMaterialiDelFoglioConLaLoroCategoria()
         Dim nuovo = NomeNuovo("Importato"), categoria = NomeNuovo("Categoria")
-        Dim file = FoglioMateriali({"I-1", nuovo, categoria, "Qty", "pz"}, {"I-2", NomeNuovo("Non scelto"), categoria, "Qty", "kg"}, {"I-3", NomeNuovo("Costo"), categoria, "Cost", "kg"})
+        ' A Qty row with no category is left out; a row with no kind does not end the scan.
+        Dim file = FoglioMateriali({"I-1", nuovo, categoria, "Qty", "pz"}, {"I-2", NomeNuovo("Non scelto"), categoria, "Qty", "kg"}, {"I-3", NomeNuovo("Costo"), categoria, "Cost", "kg"},
+                                   {"I-4", NomeNuovo("Senza categoria"), "", "Qty", "pz"}, {"I-5", "Nota", categoria, "", ""}, {"I-6", NomeNuovo("Dopo la nota"), categoria, "Qty", "kg"})
         Using messaggi As New RispostaMessaggi()
             Dim finestra = Importa("cmdImporta", file)
             Dim trovati = Controllo(Of CheckedListBox)(finestra, "lstMateriali")
-            Assert.Equal(2, trovati.Items.Count)
+            Assert.Equal(3, trovati.Items.Count)
             trovati.SetItemChecked(trovati.Items.IndexOf(nuovo), True)
             Imposta(finestra, "chkColtivazione", True)
             Gestore(finestra, "cmdImporta_Click")

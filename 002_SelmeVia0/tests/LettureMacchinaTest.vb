@@ -1,5 +1,5 @@
 ' frmMacchine > Letture: the reading descriptions of a machine (frmLettureMacchina) are listed and
-' a new one is saved, on a machine typed below with id 9101.
+' a new one is saved after one the database refused, on a machine typed below with id 9101.
 Imports SelmeVia._0
 
 <Collection("BancaDati")>
@@ -29,6 +29,13 @@ Public Class LettureMacchinaTest
             Assert.Equal("Pala letture", frm.lblMacchina.Text)
             Assert.Equal({"Contaore"}, frm.grdLetture.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("Descrizione").Value)))
 
+            ' A description longer than the column's 100 characters is refused by the database.
+            frm.cmdNuovo.PerformClick()
+            frm.txtDescrizione.Text = New String("x"c, 120)
+            Using messaggi As New RispostaMessaggi()
+                frm.cmdInserisci.PerformClick()
+                Assert.StartsWith("Errore inserimento descrizione lettura macchina.", messaggi.Testi.Single())
+            End Using
             frm.cmdNuovo.PerformClick()
             frm.txtDescrizione.Text = "Ore motore"
             Using messaggi As New RispostaMessaggi()

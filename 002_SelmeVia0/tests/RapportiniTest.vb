@@ -68,6 +68,12 @@ Public Class RapportiniTest
     Public Sub ModificaIntestazione_ScriveTurnoCantiereECoefficiente()
         Dim frm = ApriRapportino()
         Assert.Equal("Primo", Ctl(Of ComboBox)(frm, "cmbTurno").SelectedItem)
+        ' With no shift chosen (as when the report's shift is no longer active) the change is refused.
+        Ctl(Of ComboBox)(frm, "cmbTurno").SelectedIndex = -1
+        Using messaggi As New RispostaMessaggi()
+            Chiama(frm, "cmdModifica_Click")
+            Assert.Equal({"Selezionare il turno!"}, messaggi.Testi)
+        End Using
         Ctl(Of ComboBox)(frm, "cmbTurno").SelectedItem = "Secondo"
         Ctl(Of ComboBox)(frm, "cmbCantiere").SelectedItem = "Cantiere due"
         Ctl(Of NumericUpDown)(frm, "nudCoefficiente").Value = 70
@@ -90,6 +96,7 @@ Public Class RapportiniTest
         Assert.Equal(0, CInt(Valore("select count(*) from rapportino where id = 9001")))
         Assert.Equal(0, CInt(Valore("select count(*) from estrazione where rapportino = 9001")))
         Assert.Null(Riga(Ctl(Of DataGridView)(frm, "grdRapportini"), 9001))
+        Assert.False(Ctl(Of Button)(frm, "cmdModifica").Enabled)
     End Sub
 
     ''' <summary>Adds a line with valori, changes its field campo to nuovo, deletes it; checks colonna of tabella at each step.</summary>
