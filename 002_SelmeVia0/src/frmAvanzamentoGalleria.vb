@@ -362,10 +362,10 @@ Public Class frmAvanzamentoGalleria
                         ' Selecting the level fires cmbLivello_SelectedIndexChanged, which reloads
                         ' the site list and the grid; the site must be set after it or it would
                         ' not be found among the items.
-                        cmbLivello.SelectedItem = recordCorrente.descLivello
+                        cmbLivello.SelectedIndex = cmbLivello.Items.IndexOf(recordCorrente.descLivello)
                         ' Selecting the site fires cmbCantiere_SelectedIndexChanged, which sets
                         ' cantiereCorrente for a later save.
-                        cmbCantiere.SelectedItem = recordCorrente.descCantiere
+                        cmbCantiere.SelectedIndex = cmbCantiere.Items.IndexOf(recordCorrente.descCantiere)
                         txtAvanzamento.Text = recordCorrente.metri
                         modModifica()
                         attivaCampi()

@@ -227,8 +227,8 @@ Public Class frmPresenze
         ' default shift; the record's own shift is set only afterwards, below, so it wins.
         cmbMatricola.SelectedItem = recordCorrente.matricola
         cmbMatricola.Enabled = False
-        cmbStato.SelectedItem = recordCorrente.descStato
-        cmbTurno.SelectedItem = recordCorrente.descTurno
+        cmbStato.SelectedIndex = cmbStato.Items.IndexOf(recordCorrente.descStato)
+        cmbTurno.SelectedIndex = cmbTurno.Items.IndexOf(recordCorrente.descTurno)
     End Sub
 
     Private Sub cmdNuovo_Click(sender As System.Object, e As System.EventArgs) Handles cmdNuovo.Click
