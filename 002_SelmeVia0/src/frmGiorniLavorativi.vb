@@ -18,7 +18,6 @@ Public Class frmGiorniLavorativi
     Private Sub AggiornaCalendario()
         Dim dataLav As Date
         Dim giornoLav As giornoCalendario
-        Dim fontintestazionemese As Font = New Font(FontFamily.GenericSansSerif, 20)
         Dim riga As Integer = 0
 
         Dim intestazione As Boolean = False
@@ -109,8 +108,6 @@ Public Class frmGiorniLavorativi
         Catch ex As Exception
             MsgBox("Errore aggiornamento calendario. " & ex.Message, MsgBoxStyle.Critical, "Errore")
             utility.LogErrore("frmGiorniLavorativi", "Errore aggiornamento calendario. " & ex.Message)
-        Finally
-            fontintestazionemese.Dispose()
         End Try
     End Sub
 
