@@ -303,9 +303,9 @@ Public Class frmObbiettivi
     End Function
     Private Sub cmbSalvaModifica_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbSalvaModifica.Click
 
-        ' Nothing is written unless every monthly field passes validation.
+        ' Nothing is written unless every monthly and annual field passes validation.
         If verificaDati() = False Then Exit Sub
-        For Each txt As System.Windows.Forms.TextBox In New System.Windows.Forms.TextBox() {txtProdSTTotAnnuale, txtProdTalcoSCAnnuale, txtProdTalcoSTAnnuale, txtProdRipienaAnnuale, txtProdRampeAnnuale}
+        For Each txt As TextBox In {txtProdSTTotAnnuale, txtProdTalcoSCAnnuale, txtProdTalcoSTAnnuale, txtProdRipienaAnnuale, txtProdRampeAnnuale}
             If Not IsNumeric(txt.Text) Then
                 MsgBox("I dati inseriti devono essere numerici!", MsgBoxStyle.Exclamation)
                 txt.SelectAll()
