@@ -48,32 +48,24 @@ Public Class frmMateriali
             txtDescrizione.Focus()
             Return False
         End If
-        ' On insert, active and deleted materials are checked; on modify, only other active materials.
+        ' Active materials are checked on insert and on modify, where the material itself is left
+        ' out; deleted materials only on insert.
+        'controllo che non esista già
+        For Each mat In datiMateriali.getElencoMateriali
+            ' Both descriptions go through utility.EliminaSpazi before comparing, so names
+            ' that differ only in what that call removes count as duplicates.
+            If (Not modModifica OrElse mat.id <> materialeCorrente.id) AndAlso utility.EliminaSpazi(mat.descrizione) = utility.EliminaSpazi(txtDescrizione.Text) Then
+                MsgBox("Esiste già un materiale con la stessa descrizione!", MsgBoxStyle.Exclamation, "Dati non corretti")
+                txtDescrizione.Focus()
+                txtDescrizione.SelectAll()
+                Return False
+            End If
+        Next
         If modModifica = False Then 'in caso di inserimento
-            'controllo che non esista già
-            For Each mat In datiMateriali.getElencoMateriali
-                ' Both descriptions go through utility.EliminaSpazi before comparing, so names
-                ' that differ only in what that call removes count as duplicates.
-                If utility.EliminaSpazi(mat.descrizione) = utility.EliminaSpazi(txtDescrizione.Text) Then
-                    MsgBox("Esiste già un materiale con la stessa descrizione!", MsgBoxStyle.Exclamation, "Dati non corretti")
-                    txtDescrizione.Focus()
-                    txtDescrizione.SelectAll()
-                    Return False
-                End If
-            Next
             'controllo che non sia tra quelli eliminati
             For Each mat In datiMateriali.getElencoMaterialiInattivi
                 If utility.EliminaSpazi(mat.descrizione) = utility.EliminaSpazi(txtDescrizione.Text) Then
                     MsgBox("Esiste già un materiale con la stessa descrizione tra i materiali eliminati! Per riabilitarlo all'inserimento selezionare Ripristina Materiali Eliminati", MsgBoxStyle.Exclamation, "Dati non corretti")
-                    txtDescrizione.Focus()
-                    txtDescrizione.SelectAll()
-                    Return False
-                End If
-            Next
-        Else
-            For Each mat In datiMateriali.getElencoMateriali
-                If mat.id <> materialeCorrente.id AndAlso utility.EliminaSpazi(mat.descrizione) = utility.EliminaSpazi(txtDescrizione.Text) Then
-                    MsgBox("Esiste già un materiale con la stessa descrizione!", MsgBoxStyle.Exclamation, "Dati non corretti")
                     txtDescrizione.Focus()
                     txtDescrizione.SelectAll()
                     Return False
