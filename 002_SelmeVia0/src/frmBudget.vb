@@ -99,8 +99,10 @@ Public Class frmBudget
 
         ' Searches only the records loaded by the last AggiornaVista. The loop does not stop at a
         ' match, so the last match wins. If nothing matches, the fields keep their previous
-        ' values, while recordCorrente is reset and Modifica and Elimina are disabled.
-        Dim trovato As Boolean = False
+        ' values, while recordCorrente stays reset and Modifica and Elimina stay disabled.
+        recordCorrente = Nothing
+        cmdModifica.Enabled = False
+        cmdElimina.Enabled = False
         For Each rec In datiVisualizzati
             Dim riga As PMClasses.Budget.recordBudget = rec
             ' Months are stored 1-based, so "Marzo" at index 2 matches mese 3.
@@ -110,7 +112,6 @@ Public Class frmBudget
                 ' Modifica and Elimina act on this record, so it must be set before those buttons
                 ' are enabled.
                 recordCorrente = riga
-                trovato = True
 
                 txtProdTalco.Text = recordCorrente.prodTalco
                 txtProdTV.Text = recordCorrente.prodTousVenent
@@ -123,12 +124,6 @@ Public Class frmBudget
             End If
 
         Next rec
-
-        If Not trovato Then
-            recordCorrente = Nothing
-            cmdModifica.Enabled = False
-            cmdElimina.Enabled = False
-        End If
 
     End Sub
 
