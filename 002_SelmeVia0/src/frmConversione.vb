@@ -55,30 +55,10 @@ Public Class frmConversione
     End Function
 
     ''' <summary>
-    ''' Progress bar helpers callable from the worker thread. Each call runs on the UI thread.
+    ''' Runs a change of the table progress bar on the UI thread, also when called from the worker.
     ''' </summary>
-    Private Sub ImpostaPassoTabella(ByVal passo As Integer)
-        If progressTabella.InvokeRequired Then
-            progressTabella.Invoke(New Action(Of Integer)(AddressOf ImpostaPassoTabella), passo)
-        Else
-            progressTabella.Step = passo
-        End If
-    End Sub
-
-    Private Sub AvanzaProgressoTabella()
-        If progressTabella.InvokeRequired Then
-            progressTabella.Invoke(New MethodInvoker(AddressOf AvanzaProgressoTabella))
-        Else
-            progressTabella.PerformStep()
-        End If
-    End Sub
-
-    Private Sub CompletaProgressoTabella()
-        If progressTabella.InvokeRequired Then
-            progressTabella.Invoke(New MethodInvoker(AddressOf CompletaProgressoTabella))
-        Else
-            progressTabella.Increment(100 - progressTabella.Value)
-        End If
+    Private Sub SullaBarraTabella(ByVal azione As MethodInvoker)
+        If progressTabella.InvokeRequired Then progressTabella.Invoke(azione) Else azione()
     End Sub
 
     ''' <summary>
@@ -1104,7 +1084,7 @@ Public Class frmConversione
         ' example, 30 rows give 3, so the bar reaches 90 after the loop and the final Increment
         ' adds the missing 10. Above 200 rows the step rounds to 0, and the bar only jumps at the
         ' end.
-        If rdrAccess(0) > 0 Then ImpostaPassoTabella(100 / rdrAccess(0))
+        If rdrAccess(0) > 0 Then SullaBarraTabella(Sub() progressTabella.Step = 100 / rdrAccess(0))
         rdrAccess.Close()
 
         strSqlConverti = "select * from ripiena"
@@ -1117,11 +1097,11 @@ Public Class frmConversione
             strSql &= ", " & utility.ConvertiAPunto(rdrAccess("ore"))
             strSql &= ", " & rdrAccess("viaggi") & ")"
             utility.EseguiSql(strSql)
-            AvanzaProgressoTabella()
+            SullaBarraTabella(AddressOf progressTabella.PerformStep)
             idRipiena += 1
         End While
         ' Tops the bar up to exactly 100, whatever the rounding of Step left over.
-        CompletaProgressoTabella()
+        SullaBarraTabella(Sub() progressTabella.Increment(100 - progressTabella.Value))
         utility.ChiudiConnessione()
         rdrAccess.Close()
         databaseAccess.ChiudiConnessione()
@@ -1153,7 +1133,7 @@ Public Class frmConversione
         databaseAccess.ApriConnessione(anno)
         Dim rdrAccess As OleDbDataReader = databaseAccess.LeggiDati(strSqlConverti)
         rdrAccess.Read()
-        If rdrAccess(0) > 0 Then ImpostaPassoTabella(100 / rdrAccess(0))
+        If rdrAccess(0) > 0 Then SullaBarraTabella(Sub() progressTabella.Step = 100 / rdrAccess(0))
         rdrAccess.Close()
         strSqlConverti = "select * from stato_presenza"
         rdrAccess = databaseAccess.LeggiDati(strSqlConverti)
@@ -1187,9 +1167,9 @@ Public Class frmConversione
                 utility.EseguiSql(strSql)
             End If
             ' Steps for every row read, including rows skipped as duplicates.
-            AvanzaProgressoTabella()
+            SullaBarraTabella(AddressOf progressTabella.PerformStep)
         End While
-        CompletaProgressoTabella()
+        SullaBarraTabella(Sub() progressTabella.Increment(100 - progressTabella.Value))
         utility.ChiudiConnessione()
         rdrAccess.Close()
         databaseAccess.ChiudiConnessione()
@@ -1220,7 +1200,7 @@ Public Class frmConversione
         databaseAccess.ApriConnessione(anno)
         Dim rdrAccess As OleDbDataReader = databaseAccess.LeggiDati(strSqlConverti)
         rdrAccess.Read()
-        If rdrAccess(0) > 0 Then ImpostaPassoTabella(100 / rdrAccess(0))
+        If rdrAccess(0) > 0 Then SullaBarraTabella(Sub() progressTabella.Step = 100 / rdrAccess(0))
         rdrAccess.Close()
         strSqlConverti = "select * from turno"
         rdrAccess = databaseAccess.LeggiDati(strSqlConverti)
@@ -1248,9 +1228,9 @@ Public Class frmConversione
                 utility.EseguiSql(strSql)
             End If
             ' Steps for every row read, including rows skipped as duplicates.
-            AvanzaProgressoTabella()
+            SullaBarraTabella(AddressOf progressTabella.PerformStep)
         End While
-        CompletaProgressoTabella()
+        SullaBarraTabella(Sub() progressTabella.Increment(100 - progressTabella.Value))
         utility.ChiudiConnessione()
         rdrAccess.Close()
         databaseAccess.ChiudiConnessione()
