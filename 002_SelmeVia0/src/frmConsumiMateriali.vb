@@ -265,8 +265,8 @@ Public Class frmConsumiMateriali
             Next
 
         Catch ex As Exception
-            'do nothing
-
+            MsgBox("Errore nel rettificare i valori. " & ex.Message)
+            utility.LogErrore("frmConsumiMateriali", "Errore nel rettificare i valori. " & ex.Message)
         End Try
 
         frmElaborazione.Close()
@@ -304,6 +304,8 @@ Public Class frmConsumiMateriali
         Dim descrizione As String
         Dim idMateriale As Integer
 
+        ' Nothing is selected before data is loaded.
+        If grdConsumi.SelectedCells.Count = 0 Then Exit Sub
         ' The row of the first selected cell is used, whichever cell was actually clicked.
         Dim riga As DataGridViewRow = grdConsumi.Rows(grdConsumi.SelectedCells(0).RowIndex)
 

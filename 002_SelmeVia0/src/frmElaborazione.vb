@@ -53,9 +53,16 @@ Public Class frmElaborazione
     End Sub
 
     ''' <summary>
-    ''' Raised back on the UI thread, so the requesting form can update its controls.
+    ''' Raised back on the UI thread, so the requesting form can update its controls. A failed
+    ''' run shows its error instead of completing the report, and a new one can be asked for.
     ''' </summary>
     Private Sub bgwProcesso_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bgwProcesso.RunWorkerCompleted
+        If e.Error IsNot Nothing Then
+            Me.Close()
+            MsgBox("Errore creazione report. " & e.Error.Message, MsgBoxStyle.Critical, "Errore")
+            If tipoElaborazione = tipologiaElaborazione.nuovoReport Then CType(richiedente, frmNuovoReport).cmdCrea.Enabled = True
+            Exit Sub
+        End If
         Select Case tipoElaborazione
             Case tipologiaElaborazione.nuovoReport
                 richiedente.ReportCompletato()

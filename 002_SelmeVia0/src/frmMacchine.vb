@@ -47,6 +47,9 @@ Public Class frmMacchine
         chkVisibileOfficina.Checked = False
         chkGasolio.Checked = False
         chkSpecificaAttivita.Checked = False
+        For i As Integer = 0 To chklstAttivita.Items.Count - 1
+            chklstAttivita.SetItemChecked(i, False)
+        Next
     End Sub
 
     Private Sub ModalitaIniziale()

@@ -321,7 +321,9 @@ Public Class frmNuovoReport
         ' is already written.
         wBook.Save()
         wBook.Close(False)
+        wBook = Nothing
         excelApp.Quit()
+        excelApp = Nothing
         LogEntry(logFile, "Excel chiuso")
         ' CreaNuovoReport catches nothing. An exception from any step propagates to the caller
         ' with Excel still running and the log still open. FormClosing later closes wBook, quits

@@ -164,9 +164,9 @@ Public Class frmReportKPI
 
             'Faccio le somme delle giornate passate e alla fine del periodo selezionato in base al pegaso
             datiGiornateLavorativeFine = datiGiorniLavorativi.DataUltimoInserimento
-            ' Days passed run from the start to the last date entered, even when that date falls
-            ' after dataFine.
-            datiGiorniPassati = datiGiorniLavorativi.giorniLavorativiPeriodo(opzioni.dataInizio, datiGiornateLavorativeFine)
+            ' Days passed run from the start to the last date entered, or to dataFine when that
+            ' date falls after it.
+            datiGiorniPassati = datiGiorniLavorativi.giorniLavorativiPeriodo(opzioni.dataInizio, If(datiGiornateLavorativeFine > opzioni.dataFine, opzioni.dataFine, datiGiornateLavorativeFine))
             fileLog.WriteLine("Giorni trascorsi nel periodo: " & datiGiorniPassati)
 
             ' Three cases for the remaining working days. If the last entered date is before the
@@ -214,7 +214,7 @@ Public Class frmReportKPI
             End If
 
             'TOUS VENENT
-            datiSterilePeriodo = datiSterile.TotaleSterile(opzioni.dataInizio, opzioni.dataFine, -1, CInt(nudCoefficiente.Value))
+            datiSterilePeriodo = datiSterile.TotaleSterile(opzioni.dataInizio, opzioni.dataFine, -1, opzioni.coefficiente)
             ' Tous venent is the sterile from coltivazione nord and sud, plus talc produced, plus
             ' sterile from grey talc.
             variabile2 = datiSterilePeriodo.totColtivazioneNord + datiSterilePeriodo.totColtivazioneSud + datiProdPeriodo.prodTotale + datiProdDettagliatoPeriodo.sterileGrigio.totale
@@ -308,7 +308,7 @@ Public Class frmReportKPI
             fileLog.WriteLine("Produttività uomo turno (tous venent): " & (variabile2 / variabile1))
 
             'KPI DETTAGLIATI
-            wSheet.Cells(26, 8) = nudCoefficiente.Value & "%"
+            wSheet.Cells(26, 8) = opzioni.coefficiente & "%"
             ' The parameters are written into column H so the sheet shows which coefficient,
             ' density and section produced the figures.
             wSheet.Cells(27, 8) = nudDensita.Value
@@ -582,7 +582,7 @@ Public Class frmReportKPI
             End If
 
             'PRODUTTIVITA' SCAVO RAMPE
-            datiSterilePeriodo = datiSterile.TotaleSterile(opzioni.dataInizio, opzioni.dataFine, -1, CInt(nudCoefficiente.Value))
+            datiSterilePeriodo = datiSterile.TotaleSterile(opzioni.dataInizio, opzioni.dataFine, -1, opzioni.coefficiente)
             fileLog.WriteLine(vbNewLine + "PRODUTTIVITA' SCAVO RAMPE")
             fileLog.WriteLine("Obbiettivo produttività: " & datiKPIPeriodo.produttivita_ut_rampe)
             wSheet.Cells(53, 4) = FormatNumber(datiKPIPeriodo.produttivita_ut_rampe, 2)
@@ -645,7 +645,7 @@ Public Class frmReportKPI
 
             'SUD ESTENSIONE
             'Dati per le tonnellate scavo rampe
-            datiSterilePeriodo = datiSterile.TotaleSterile(opzioni.dataInizio, opzioni.dataFine, 3, CInt(nudCoefficiente.Value))
+            datiSterilePeriodo = datiSterile.TotaleSterile(opzioni.dataInizio, opzioni.dataFine, 3, opzioni.coefficiente)
             datiStatistichePeriodo = datiStatistichePersonale.getGiornateOperaiScavo(opzioni.dataInizio, opzioni.dataFine, 3)
             variabile1 = datiStatistichePeriodo.totale
             fileLog.WriteLine("Tonnellate scavo rampe sud estensione: " & datiSterilePeriodo.scavoRampeEstSud)
@@ -707,11 +707,17 @@ Public Class frmReportKPI
         Finally
             'Salva file
             fileLog.Close()
-            ' The workbook is saved even after an error, so a partly filled report can be opened.
+            ' The workbook, once opened, is saved even after an error, so a partly filled report can be opened.
             ' Close(False) skips a second save, and Quit ends the hidden Excel instance.
-            wBook.Save()
-            wBook.Close(False)
-            excelApp.Quit()
+            If wBook IsNot Nothing Then
+                wBook.Save()
+                wBook.Close(False)
+                wBook = Nothing
+            End If
+            If excelApp IsNot Nothing Then
+                excelApp.Quit()
+                excelApp = Nothing
+            End If
         End Try
 
     End Sub

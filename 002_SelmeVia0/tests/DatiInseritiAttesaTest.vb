@@ -78,6 +78,8 @@ Partial Public Class DatiInseritiTest
 
         Dim frm As New frmConsumiMateriali
         frm.Show()
+        ' A double-click on the grid before loading does nothing.
+        Gestore(frm, "grdConsumi_DoubleClick")
         frm.dateStart.Value = Oggi
         frm.dateEnd.Value = Oggi
         frm.txtPercorso.Text = foglio

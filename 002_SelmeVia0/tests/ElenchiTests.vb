@@ -243,6 +243,10 @@ Public Class ElenchiTests
             Assert.Equal({"Modificare i dati della macchina corrente?"}, messaggi.Testi)
         End Using
         Assert.Equal({attivita(1)}, legate())
+        ' New after a machine with activities: none of its ticks is left for the new one.
+        Scegli(frm, Scheda("frmMacchine"), nome)
+        Clic(frm, "cmdNuovo")
+        Assert.Empty(elenco.CheckedItems)
     End Sub
 
 End Class

@@ -211,6 +211,10 @@ Public Class ReportTest
         frm.dtpFine.Value = G2.AddHours(9)
         frm.nudDensita.Value = 3
         frm.nudSezione.Value = 10
+        ' Coefficient box unticked: 80% for all the figures, whatever the spinner says.
+        frm.nudCoefficiente.Value = 60
+        ' A report entered a week after the period does not add its days to the days passed.
+        Esegui("insert into rapportino (id, data, settimana, turno, capoturno, cantiere, lavoro, coefficiente, ore_tot) values (9306, @p0, 11, 9301, 'T930', 9301, 9301, 80, 8)", G2.AddDays(7))
         Using messaggi As New RispostaMessaggi(DialogResult.No)
             frm.cmdCrea.PerformClick()
             Attendi(Function() messaggi.Testi.Count > 0)
@@ -222,8 +226,41 @@ Public Class ReportTest
         End Using
         ' Talc at 80%: 70 t Nord + 42 t Sud; density and section as typed; Nord under talc: (70 talc + 30 cultivation + 10 grey waste) t over 2 shifts.
         Assert.Equal(New Object() {1000.0, 112.0, 888.0, 3.0, 10.0, 55.0, 1.83}, Celle(kpi, "D10", "E10", "F10", "H27", "H28", "D38", "G38"))
+        ' 112 t over the 2 working days of the period; the coefficient used.
+        Assert.Equal(New Object() {56.0, 0.8}, Celle(kpi, "H10", "H26"))
         ' Backfill 30 m³ over 1 shift; Estensione Sud ramps: 60 t over half a shift, in metres at 3 t/m³ and 10 m².
         Assert.Equal(New Object() {30.0, 120.0, 4.0, 70.0, 30.0, 2.0, 1.0}, Celle(kpi, "D46", "D57", "F57", "D61", "E62", "D69", "E70"))
+    End Sub
+
+    <Fact>
+    Public Sub NuovoReportEKPI_SenzaModello_LErroreEMostrato()
+        Dim modelli = IO.Path.Combine(My.Application.Info.DirectoryPath, "Modelli")
+        For Each f In {"ProvaReportb.xls", "ReportDettaglioKPI.xls"}
+            IO.File.Move(IO.Path.Combine(modelli, f), IO.Path.Combine(modelli, f & ".via"))
+        Next
+        Try
+            Dim frm As New frmNuovoReport
+            frm.Show()
+            Using messaggi As New RispostaMessaggi With {.FileDaSalvare = salvato}
+                frm.cmdCrea.PerformClick()
+                Attendi(Function() frm.cmdCrea.Enabled)
+                ' No save of a report that was not made.
+                Assert.StartsWith("Errore creazione report. ", messaggi.Testi.Single())
+            End Using
+            Dim kpi As New frmReportKPI
+            kpi.Show()
+            Using messaggi As New RispostaMessaggi(DialogResult.OK, DialogResult.No)
+                kpi.cmdCrea.PerformClick()
+                Attendi(Function() messaggi.Testi.Count = 2)
+                ' The form's own error, then its end as usual: no workbook was opened to close.
+                Assert.StartsWith("Errore creazione report KPI avanzato. ", messaggi.Testi(0))
+                Assert.Equal("Visualizzare in dettaglio i passaggi per la creazione del report?", messaggi.Testi(1))
+            End Using
+        Finally
+            For Each f In {"ProvaReportb.xls", "ReportDettaglioKPI.xls"}
+                IO.File.Move(IO.Path.Combine(modelli, f & ".via"), IO.Path.Combine(modelli, f))
+            Next
+        End Try
     End Sub
 
     <Fact>
