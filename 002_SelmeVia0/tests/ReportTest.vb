@@ -234,8 +234,8 @@ Public Class ReportTest
 
     <Fact>
     Public Sub NuovoReportEKPI_SenzaModello_LErroreEMostrato()
-        Dim modelli = IO.Path.Combine(My.Application.Info.DirectoryPath, "Modelli")
-        For Each f In {"ProvaReportb.xls", "ReportDettaglioKPI.xls"}
+        Dim modelli = IO.Path.Combine(My.Application.Info.DirectoryPath, "Modelli"), nascosti = {"ProvaReportb.xls", "ReportDettaglioKPI.xls"}
+        For Each f In nascosti
             IO.File.Move(IO.Path.Combine(modelli, f), IO.Path.Combine(modelli, f & ".via"))
         Next
         Try
@@ -257,7 +257,7 @@ Public Class ReportTest
                 Assert.Equal("Visualizzare in dettaglio i passaggi per la creazione del report?", messaggi.Testi(1))
             End Using
         Finally
-            For Each f In {"ProvaReportb.xls", "ReportDettaglioKPI.xls"}
+            For Each f In nascosti
                 IO.File.Move(IO.Path.Combine(modelli, f & ".via"), IO.Path.Combine(modelli, f))
             Next
         End Try
